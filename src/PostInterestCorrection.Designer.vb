@@ -21,7 +21,7 @@ Partial Class PostInterestCorrection
     Friend WithEvents cnPririnor As System.Data.SqlClient.SqlConnection
     Friend WithEvents daPost As System.Data.SqlClient.SqlDataAdapter
     Friend WithEvents btnFill As System.Windows.Forms.Button
-    Friend WithEvents dsLookup As Common.dsLookup
+    Friend WithEvents dsLookup As InterestLibrary.dsLookup
     Friend WithEvents ts As System.Windows.Forms.DataGridTableStyle
     Friend WithEvents colFromDate As System.Windows.Forms.DataGridTextBoxColumn
     Friend WithEvents colToDate As System.Windows.Forms.DataGridTextBoxColumn
@@ -49,7 +49,7 @@ Partial Class PostInterestCorrection
         Me.lblAccountName = New System.Windows.Forms.Label()
         Me.lblAccount = New System.Windows.Forms.Label()
         Me.dg = New System.Windows.Forms.DataGrid()
-        Me.dsLookup = New Common.dsLookup()
+        Me.dsLookup = New InterestLibrary.dsLookup()
         Me.ts = New System.Windows.Forms.DataGridTableStyle()
         Me.colFromDate = New System.Windows.Forms.DataGridTextBoxColumn()
         Me.colToDate = New System.Windows.Forms.DataGridTextBoxColumn()
