@@ -52,6 +52,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
             For Each t As DataTable In mDatabase.Tables.Data
                 sb.AppendLine("[" & t.TableName & "]")
                 For Each r As DataRow In t.Rows
+                    ' Rows the screen deleted (suppressed) are not printed, as the viewer does not show them.
+                    If r.RowState = DataRowState.Deleted Then Continue For
                     sb.AppendLine(String.Join(vbTab, Array.ConvertAll(r.ItemArray, Function(o) Convert.ToString(o))))
                 Next
             Next
