@@ -210,11 +210,11 @@ Partial Public Class frmRebatesCalculation
             For Each rDr In HedgeTable.Rows
                 ' Amounts are rounded to Curr_Degits decimal places, and a line that rounds to
                 ' zero gets no voucher line. With 3 digits, 0.0004 becomes 0 and is skipped.
-                If Math.Round(rDr("Amount"), clsCommon.SystemSettings.Curr_Degits) <> 0 Then
+                If Math.Round(rDr("FinalAmount"), clsCommon.SystemSettings.Curr_Degits) <> 0 Then
                     dr1 = AllDt.NewRow
                     dr1("transId") = VoucherHeaderID
                     dr1("Account") = rDr("Account")
-                    dr1("Amount") = Math.Round(rDr("Amount"), clsCommon.SystemSettings.Curr_Degits)
+                    dr1("Amount") = Math.Round(rDr("FinalAmount"), clsCommon.SystemSettings.Curr_Degits)
                     dr1("Sign") = cls_Accounting.Cridet
                     dr1("DESCRIPTIONAR") = Descriptionar
                     If clsCommon.SystemSettings.CurentLanguage = Utilities.clsLanguage.Language.Arabic Then
