@@ -74,6 +74,7 @@ Partial Class frmCustomersInterest
     Friend WithEvents SqlUpdateCommand1 As System.Data.SqlClient.SqlCommand
     Friend WithEvents SqlDeleteCommand1 As System.Data.SqlClient.SqlCommand
     Friend WithEvents btnFindAccount As System.Windows.Forms.Button
+    Friend WithEvents btnFacilities As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim AppReader As System.Configuration.AppSettingsReader = New System.Configuration.AppSettingsReader
         Me.daCustomersInterest = New System.Data.SqlClient.SqlDataAdapter
@@ -89,6 +90,7 @@ Partial Class frmCustomersInterest
         Me.errProv = New System.Windows.Forms.ErrorProvider
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.btnFindAccount = New System.Windows.Forms.Button
+        Me.btnFacilities = New System.Windows.Forms.Button
         Me.lblSubAccName = New System.Windows.Forms.Label
         Me.lblSubAccountID = New System.Windows.Forms.Label
         Me.txtSubAccount = New System.Windows.Forms.TextBox
@@ -320,6 +322,13 @@ Partial Class frmCustomersInterest
         Me.btnFindAccount.Size = New System.Drawing.Size(24, 20)
         Me.btnFindAccount.TabIndex = 84
         Me.btnFindAccount.Text = "..."
+        '
+        'btnFacilities
+        '
+        Me.btnFacilities.Location = New System.Drawing.Point(8, 16)
+        Me.btnFacilities.Name = "btnFacilities"
+        Me.btnFacilities.Size = New System.Drawing.Size(90, 23)
+        Me.btnFacilities.Text = "التسهيلات"
         '
         'lblSubAccName
         '
@@ -634,6 +643,7 @@ Partial Class frmCustomersInterest
         '
         'GroupBox2
         '
+        Me.GroupBox2.Controls.Add(Me.btnFacilities)
         Me.GroupBox2.Controls.Add(Me.chkFacilities)
         Me.GroupBox2.Controls.Add(Me.chkClosed)
         Me.GroupBox2.Controls.Add(Me.lblFacilities)

@@ -678,7 +678,7 @@ Partial Class frmCustomersInterest
 
     End Sub
 
-    Private Sub btnFacilities_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFacilities_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFacilities.Click
         Try
             frm.MdiParent = MdiParent
             If Common.clsCommon.SystemSettings.CurentLanguage = Utilities.clsLanguage.Language.English Then
