@@ -646,6 +646,11 @@ Partial Class frmCustomersInterest
     ''' TextChanged handlers.
     ''' </summary>
     Private Sub frmCustomersInterest_NewRecord() Handles MyBase.NewRecord
+        ' A new record starts from no rates, so its notes don't compare with the last record shown.
+        OriginalCr = 0
+        OriginalDr = 0
+        OriginalEx = 0
+        OriginalLine = 0
         Me.lblSubAccName.Text = ""
         Me.lblSubAccSymbol.Text = ""
         Me.txtSubAccount.Text = ""
