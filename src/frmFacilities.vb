@@ -157,12 +157,12 @@ Public Class frmFacilities
     ''' </summary>
     Private Sub chkClosed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkClosed.CheckedChanged
         If chkClosed.Checked Then
-            dtBeginDate.Enabled = True
-            dtEndDate.Enabled = True
-            lblClosed.Text = "True"
-        Else
             dtBeginDate.Enabled = False
             dtEndDate.Enabled = False
+            lblClosed.Text = "True"
+        Else
+            dtBeginDate.Enabled = True
+            dtEndDate.Enabled = True
             lblClosed.Text = "False"
         End If
     End Sub
@@ -297,6 +297,7 @@ Public Class frmFacilities
                     Exit Sub
                 End If
 
+                If mode = frmDataEntry.UpdateMode.AddNew Then Message = CanAddNewFacilities(Customer_Number)
                 If Message IsNot Nothing Then
                     MessageBox.Show(Message)
                     Cancel = True
@@ -321,8 +322,9 @@ Public Class frmFacilities
 #End Region
 
     Private Sub frmFacilities_PositionChanged(ByVal currentPosition As Integer) Handles MyBase.PositionChanged
-        ' Add is allowed only when no record is positioned.
-        If currentPosition > 0 Then
+        ' The base passes the record's ID; Add is allowed unless the shown record's position is
+        ' past the first.
+        If BindingContext(dsFacilities, TableName).Position > 0 Then
             btnNew.Enabled = False
         Else : btnNew.Enabled = True
         End If
