@@ -144,7 +144,7 @@ Public Class frmChangeAllCustomersInterestRate
             AccountsComm.CommandText = "GetMarketAccount"
             AccountsComm.Connection = cnPririnor
             AccountsComm.Parameters.Add("@market", clsCommon.SystemSettings.ASE_Market)
-            AccountsComm.Parameters.Add("@accountType", Common.clsASEMarketAccounts.CustomerAccounts.CommissionAccount)
+            AccountsComm.Parameters.Add("@accountType", Common.clsASEMarketAccounts.CustomerAccounts.Margin)
             cnPririnor.Open()
             Dim dr As SqlDataReader
             dr = AccountsComm.ExecuteReader
@@ -165,7 +165,7 @@ Public Class frmChangeAllCustomersInterestRate
 
                     drAccount = tbDynamicAccounts.NewRow
                     drAccount.Item("Node") = dr("Account")
-                    ' The market commission node counts as the local margin node; the marginable
+                    ' The market's margin node is the local margin node; the marginable
                     ' international nodes are appended below with IsLocal 0, giving the loop a
                     ' Node-to-market lookup.
                     drAccount.Item("IsLocal") = 1
