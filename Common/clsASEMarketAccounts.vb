@@ -9,7 +9,6 @@ Public Class clsASEMarketAccounts
     Public Enum CustomerAccounts
         Margin = 1
         InvestorAccount = 2
-        CommissionAccount = 3
     End Enum
 
     ' cmnMarketAccounts.accountType of the market's own accounts (apart from the codes above).

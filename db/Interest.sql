@@ -184,11 +184,11 @@ CREATE TABLE cmnInternationalMarginCustomers (
 GO
 
 -- Market account mapping read by GetMarketAccount: for a market (SystemSettings.ASE_Market) and a
--- customer account type (Common.clsASEMarketAccounts.CustomerAccounts: investor, commission, margin ...)
+-- customer account type (Common.clsASEMarketAccounts.CustomerAccounts: investor, margin)
 -- the account or node the customers' accounts of that type live under. The interest screens accept a
 -- mapping only when AccountIsNode = 1 and CreateChildAccout = 0 (a node whose customer accounts exist
 -- already). One row per (market, accountType). accountType codes: 1 margin (equal to the margin portfolio
--- type, SystemSettings.MarginAccount_Type), 2 investor, 3 commission (CustomerAccounts); 4 the market's
+-- type, SystemSettings.MarginAccount_Type), 2 investor (CustomerAccounts); 4 the market's
 -- margin fees income account (Common.clsASEMarketAccounts.ASEMarketAccounts, a posting account).
 CREATE TABLE cmnMarketAccounts (
     market int NOT NULL,

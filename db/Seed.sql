@@ -47,7 +47,6 @@ GO
 --                                              17 41/0002 excess commission income
 --  18 51/0000 node  Expenses                   19 51/0001 interest expense
 --                                              20 41/0003 margin interest fees income
---  21 14/0000 node  Customers' commissions (no accounts yet)
 INSERT INTO accAccounts (Chart, AccountNo, AccountNumber, Parent, IsNode, AccountLevel, NameAr, NameEn, Currency)
 VALUES (1, '11/0000', 0, NULL, 1, 1, N'النقد والبنوك', 'Cash and Banks', 1)
 INSERT INTO accAccounts (Chart, AccountNo, AccountNumber, Parent, IsNode, AccountLevel, NameAr, NameEn, Currency)
@@ -88,16 +87,13 @@ INSERT INTO accAccounts (Chart, AccountNo, AccountNumber, Parent, IsNode, Accoun
 VALUES (1, '51/0001', 1, 18, 0, 2, N'مصروف الفوائد', 'Interest Expense', 1)
 INSERT INTO accAccounts (Chart, AccountNo, AccountNumber, Parent, IsNode, AccountLevel, NameAr, NameEn, Currency)
 VALUES (1, '41/0003', 3, 15, 0, 2, N'إيراد فوائد التمويل على الهامش', 'Margin Interest Fees Income', 1)
-INSERT INTO accAccounts (Chart, AccountNo, AccountNumber, Parent, IsNode, AccountLevel, NameAr, NameEn, Currency)
-VALUES (1, '14/0000', 0, NULL, 1, 1, N'عمولات العملاء', 'Customers Commissions', 1)
 GO
 
 -- The account mapping of market 1 (cmnMarketAccounts.accountType = Common.clsASEMarketAccounts codes):
--- 1 margin node 13/0000 (9), 2 investor (customers') node 12/0000 (3), 3 commission node 14/0000 (21),
--- 4 margin fees income account 41/0003 (20).
+-- 1 margin node 13/0000 (9), 2 investor (customers') node 12/0000 (3), 4 margin fees income account
+-- 41/0003 (20).
 INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 1, 9, 1, 0)
 INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 2, 3, 1, 0)
-INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 3, 21, 1, 0)
 INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 4, 20, 0, 0)
 GO
 
