@@ -90,10 +90,10 @@ VALUES (1, '41/0003', 3, 15, 0, 2, N'إيراد فوائد التمويل على
 GO
 
 -- The account mapping of market 1 (cmnMarketAccounts.accountType = Common.clsASEMarketAccounts codes):
--- 1 margin node 13/0000 (9), 2 investor (customers') node 12/0000 (3), 4 margin fees income account
--- 41/0003 (20).
+-- 1 margin node 13/0000 (9), 2 investor node, the node of the margin investors' accounts that
+-- frmCustomersInterest holds to the margin rates, 13/0000 (9), 4 margin fees income account 41/0003 (20).
 INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 1, 9, 1, 0)
-INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 2, 3, 1, 0)
+INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 2, 9, 1, 0)
 INSERT INTO cmnMarketAccounts (market, accountType, Account, AccountIsNode, CreateChildAccout) VALUES (1, 4, 20, 0, 0)
 GO
 
