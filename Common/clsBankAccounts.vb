@@ -82,9 +82,11 @@ Public Class clsBankAccounts
     '   AsTradeDate: the lines entered by ToDate count on their VoucherDate (trade date).
     '   Otherwise:   the lines entered by ToDate count on their DueDate, so a voucher entered after the
     '                period with a value date inside it changes only the value-date (correction) result.
+    ' Interest vouchers (SysID 101) and their corrections (102) are posted at the end of their value date,
+    ' after that day's interest: they count from the next day, so a period's own interest earns none in it.
     Friend Function GetDailyBalances(ByVal Account As Integer, ByVal FromDate As Date, ByVal ToDate As Date, ByVal ByValueDate As Boolean, ByVal AsTradeDate As Boolean, ByVal Transaction As SqlTransaction) As Double()
         Dim TradeDate As Boolean = AsTradeDate And Not ByValueDate
-        Dim cmd As New SqlCommand("SELECT accTransactionHeader.VoucherDate, accTransactionHeader.DueDate, accTransactionDetails.Amount, accTransactionDetails.Sign " & _
+        Dim cmd As New SqlCommand("SELECT accTransactionHeader.VoucherDate, accTransactionHeader.DueDate, accTransactionHeader.SysID, accTransactionDetails.Amount, accTransactionDetails.Sign " & _
             "FROM accTransactionDetails INNER JOIN accTransactionHeader ON accTransactionDetails.transId = accTransactionHeader.transId " & _
             "WHERE (accTransactionDetails.Account = @Account) AND (accTransactionHeader.Status = 2)")
         If Not ByValueDate Then cmd.CommandText &= " AND (accTransactionHeader.VoucherDate < @ToNext)"
@@ -96,6 +98,7 @@ Public Class clsBankAccounts
         Dim Opening As Double
         For Each r As DataRow In GetTable(mConnection, cmd, Transaction).Rows
             Dim Day As Integer = CInt((CDate(r(If(TradeDate, "VoucherDate", "DueDate"))).Date - FromDate.Date).TotalDays)
+            If CInt(r("SysID")) = clsCommon.VoucherHeaderField.Interest Or CInt(r("SysID")) = clsVoucher.VoucherSystemIDs.InterestCorrection Then Day += 1
             Dim Amount As Double = CDbl(r("Amount")) * CInt(r("Sign"))
             If Day < 0 Then
                 Opening += Amount
