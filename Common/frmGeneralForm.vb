@@ -32,8 +32,36 @@ Public Class frmGeneralForm
         For Each cmb As ComboBox In combos
             SetField(cmb.Name, cmb)
         Next
+        FindGrids(Me)
         MyBase.CreateHandle()
     End Sub
+
+    ' Two faults of Mono's DataGrid, met by the grids of the screens:
+    ' - a grid starts editing its current cell when it gets the focus; a read-only grid with no rows whose
+    '   list allows new rows has no cell to edit there, and the failure ends the program. A read-only grid
+    '   takes no new rows, so its list is told so as the grid gets the focus;
+    ' - the view a grid shows does not report the first row its table ever gets, so a grid filled with one
+    '   row stays empty; the grid's list is refreshed when its table gets a first row.
+    Private Sub FindGrids(ByVal parent As Control)
+        For Each ctl As Control In parent.Controls
+            Dim grid As DataGrid = TryCast(ctl, DataGrid)
+            If grid IsNot Nothing AndAlso grid.ReadOnly Then AddHandler grid.Enter, Sub()
+                                                                                 If GridView(grid) IsNot Nothing Then GridView(grid).AllowNew = False
+                                                                             End Sub
+            If grid IsNot Nothing AndAlso GridView(grid) IsNot Nothing Then
+                AddHandler GridView(grid).Table.RowChanged, Sub(sender As Object, e As DataRowChangeEventArgs)
+                                                               If e.Action = DataRowAction.Add AndAlso e.Row.Table.Rows.Count = 1 AndAlso GridView(grid) IsNot Nothing Then CType(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager).Refresh()
+                                                           End Sub
+            End If
+            FindGrids(ctl)
+        Next
+    End Sub
+
+    ' The view a grid shows; Nothing when it shows no table.
+    Private Function GridView(ByVal grid As DataGrid) As DataView
+        If grid.DataSource Is Nothing Then Return Nothing
+        Return TryCast(CType(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager).List, DataView)
+    End Function
 
     Private Sub FindLookupCombos(ByVal parent As Control, ByVal combos As List(Of ComboBox))
         For Each ctl As Control In parent.Controls
