@@ -1434,7 +1434,8 @@ GO
 -- ===================================================================================================
 -- Value-date (back-due-date) corrections, frmInterestCorrection. Interest posted to a customer is a voucher
 -- with SysID 101 and ReferenceType 104/107 (debit interest), 105/108 (credit interest) or 106/109 (excess
--- commission) whose customer line carries the amount.
+-- commission) whose customer line carries the amount; a posted correction of it (PostInterestCorrection) is
+-- a voucher with SysID 102 and ReferenceType 110/111/112, entered later with the period's end as DueDate.
 -- ===================================================================================================
 
 -- The entries, on accounts with an interest record of type @Type in chart @chartOfAccounts, whose value date
@@ -1476,7 +1477,8 @@ END
 GO
 
 -- The interest vouchers of system @SysID (101) on account @Account entered from @FromDate to @ToDate
--- (the last closed period; the dates may carry a time of day): one row per voucher line.
+-- (the last closed period; the dates may carry a time of day), and the posted corrections of them (SysID
+-- 102) whose value date lies there, dated by it: one row per voucher line.
 CREATE PROCEDURE cmnCustomerInterestPeriodsTsc_BackDueDate
     @Account int,
     @FromDate datetime,
@@ -1485,15 +1487,18 @@ CREATE PROCEDURE cmnCustomerInterestPeriodsTsc_BackDueDate
 AS
 BEGIN
 SET NOCOUNT ON
-SELECT accTransactionHeader.VoucherDate, accTransactionDetails.Amount, accTransactionDetails.Sign,
-    accTransactionHeader.ReferenceType
+SELECT CASE WHEN accTransactionHeader.SysID = 102 THEN accTransactionHeader.DueDate ELSE accTransactionHeader.VoucherDate END AS VoucherDate,
+    accTransactionDetails.Amount, accTransactionDetails.Sign, accTransactionHeader.ReferenceType
 FROM accTransactionDetails
     INNER JOIN accTransactionHeader ON accTransactionDetails.transId = accTransactionHeader.transId
-WHERE (accTransactionDetails.Account = @Account) AND (accTransactionHeader.SysID = @SysID)
-  AND (accTransactionHeader.Status <> 4)
-  AND (DATEDIFF(day, @FromDate, accTransactionHeader.VoucherDate) >= 0)
-  AND (DATEDIFF(day, accTransactionHeader.VoucherDate, @ToDate) >= 0)
-ORDER BY accTransactionHeader.VoucherDate, accTransactionHeader.transId
+WHERE (accTransactionDetails.Account = @Account) AND (accTransactionHeader.Status <> 4)
+  AND (((accTransactionHeader.SysID = @SysID)
+        AND (DATEDIFF(day, @FromDate, accTransactionHeader.VoucherDate) >= 0)
+        AND (DATEDIFF(day, accTransactionHeader.VoucherDate, @ToDate) >= 0))
+    OR ((accTransactionHeader.SysID = 102) AND (accTransactionHeader.ReferenceType IN (110, 111, 112))
+        AND (DATEDIFF(day, @FromDate, accTransactionHeader.DueDate) >= 0)
+        AND (DATEDIFF(day, accTransactionHeader.DueDate, @ToDate) >= 0)))
+ORDER BY CASE WHEN accTransactionHeader.SysID = 102 THEN accTransactionHeader.DueDate ELSE accTransactionHeader.VoucherDate END, accTransactionHeader.transId
 END
 GO
 
@@ -1520,9 +1525,10 @@ END
 GO
 
 -- The interest already posted to account @Account for the period @FromDate..@ToDate by vouchers of system
--- @SysID, per kind (Type 0 debit interest, 1 credit interest, 2 excess commission): TotInt is the signed
--- sum of the customer lines (debit negative, credit positive); the screen compares its absolute value with
--- the interest recalculated by value date.
+-- @SysID, and by the corrections of it posted since (SysID 102, by their value date), per kind (Type 0
+-- debit interest, 1 credit interest, 2 excess commission): TotInt is the signed sum of the customer lines
+-- (debit negative, credit positive); the screen compares its absolute value with the interest
+-- recalculated by value date, so a period corrected before is corrected again only by what changed since.
 CREATE PROCEDURE cmnCustomerInterestSum_BackDueDate
     @Account int,
     @FromDate datetime,
@@ -1531,19 +1537,21 @@ CREATE PROCEDURE cmnCustomerInterestSum_BackDueDate
 AS
 BEGIN
 SET NOCOUNT ON
-SELECT CASE WHEN accTransactionHeader.ReferenceType IN (104, 107) THEN 0
-            WHEN accTransactionHeader.ReferenceType IN (105, 108) THEN 1
+SELECT CASE WHEN accTransactionHeader.ReferenceType IN (104, 107, 110) THEN 0
+            WHEN accTransactionHeader.ReferenceType IN (105, 108, 111) THEN 1
             ELSE 2 END AS Type,
     SUM(accTransactionDetails.Amount * accTransactionDetails.Sign) AS TotInt
 FROM accTransactionDetails
     INNER JOIN accTransactionHeader ON accTransactionDetails.transId = accTransactionHeader.transId
-WHERE (accTransactionDetails.Account = @Account) AND (accTransactionHeader.SysID = @SysID)
-  AND (accTransactionHeader.Status <> 4)
-  AND (accTransactionHeader.ReferenceType IN (104, 105, 106, 107, 108, 109))
-  AND (DATEDIFF(day, @FromDate, accTransactionHeader.VoucherDate) >= 0)
-  AND (DATEDIFF(day, accTransactionHeader.VoucherDate, @ToDate) >= 0)
-GROUP BY CASE WHEN accTransactionHeader.ReferenceType IN (104, 107) THEN 0
-              WHEN accTransactionHeader.ReferenceType IN (105, 108) THEN 1
+WHERE (accTransactionDetails.Account = @Account) AND (accTransactionHeader.Status <> 4)
+  AND (((accTransactionHeader.SysID = @SysID) AND (accTransactionHeader.ReferenceType IN (104, 105, 106, 107, 108, 109))
+        AND (DATEDIFF(day, @FromDate, accTransactionHeader.VoucherDate) >= 0)
+        AND (DATEDIFF(day, accTransactionHeader.VoucherDate, @ToDate) >= 0))
+    OR ((accTransactionHeader.SysID = 102) AND (accTransactionHeader.ReferenceType IN (110, 111, 112))
+        AND (DATEDIFF(day, @FromDate, accTransactionHeader.DueDate) >= 0)
+        AND (DATEDIFF(day, accTransactionHeader.DueDate, @ToDate) >= 0)))
+GROUP BY CASE WHEN accTransactionHeader.ReferenceType IN (104, 107, 110) THEN 0
+              WHEN accTransactionHeader.ReferenceType IN (105, 108, 111) THEN 1
               ELSE 2 END
 END
 GO
