@@ -73,7 +73,9 @@ Public Class frmInterestCorrection
 
     Private Sub cmbAccType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAccType.SelectedIndexChanged
         Try
-            If cmbAccType.Text = "" Then
+            ' While Load's fill of the types is still reading (connection open) the first row's
+            ' selection is skipped: Load calls this handler itself once the fill is done.
+            If cmbAccType.Text = "" Or cnPririnor.State <> ConnectionState.Closed Then
                 Exit Sub
             End If
             Dim da As New SqlDataAdapter
