@@ -419,6 +419,12 @@ Public Class frmInterestCorrection
             If dsLookup.cmnInterestPeriods.Rows.Count = 0 Then
                 Exit Sub
             End If
+            ' The grid holds one row per transaction and the combo one item per period, so the
+            ' chosen period is read from its first grid row, the one with the item's dates.
+            Dim Period As Integer
+            Do While CDate(dsLookup.cmnInterestPeriods.Rows(Period)("FromDate")).Date & " - " & CDate(dsLookup.cmnInterestPeriods.Rows(Period)("ToDate")).Date <> cmbPeriod.Text
+                Period += 1
+            Loop
             btnCalculate.Enabled = False
             Dim dt As New DataTable
             Dim cmdCheckExsiste As New SqlCommand
@@ -434,7 +440,7 @@ Public Class frmInterestCorrection
             ' Every period before the selected one must already have a correction row that is not
             ' in Status 4 with the same FromDate and ValueDate. The first gap stops the run and
             ' names that period, so periods have to be corrected in order.
-            For p = 0 To cmbPeriod.SelectedIndex - 1
+            For p = 0 To Period - 1
                 cmdCheckExsiste.Parameters("@FromDate").Value = CDate(dsLookup.cmnInterestPeriods.Rows(p)("FromDate")).Date
                 cmdCheckExsiste.Parameters("@ToDate").Value = CDate(dsLookup.cmnInterestPeriods.Rows(p)("ToDate")).Date
                 Dim SqlCheckExsiste As SqlDataReader
@@ -483,10 +489,8 @@ Public Class frmInterestCorrection
             cmdCheckExsiste.CommandText = "cmnCustomerInterestSum_BackDueDate"
             da.SelectCommand = cmdCheckExsiste
             da.SelectCommand.Parameters.Add("@Account", lblAccountID.Text)
-            ' Period rows are addressed by the combo index. This relies on cmnInterestPeriods rows
-            ' lining up one to one with cmbPeriod items in the same order.
-            da.SelectCommand.Parameters.Add("@FromDate", CDate(dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("FromDate")).Date)
-            da.SelectCommand.Parameters.Add("@ToDate", CDate(dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("ToDate")).Date)
+            da.SelectCommand.Parameters.Add("@FromDate", CDate(dsLookup.cmnInterestPeriods.Rows(Period)("FromDate")).Date)
+            da.SelectCommand.Parameters.Add("@ToDate", CDate(dsLookup.cmnInterestPeriods.Rows(Period)("ToDate")).Date)
             da.SelectCommand.Parameters.Add("@SysID", 101)
             da.Fill(dtInterest)
 
@@ -538,7 +542,7 @@ Public Class frmInterestCorrection
                 Exit Sub
             End If
             SqlUser.Close()
-            dt = cls.GetAccrudeInterestWithFacilities(lblAccountID.Text, dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("FromDate"), dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("ToDate"), CreditInterest, DebitInterest, CrInterestYearDays, DrInterestYearDays, True, False, False)
+            dt = cls.GetAccrudeInterestWithFacilities(lblAccountID.Text, dsLookup.cmnInterestPeriods.Rows(Period)("FromDate"), dsLookup.cmnInterestPeriods.Rows(Period)("ToDate"), CreditInterest, DebitInterest, CrInterestYearDays, DrInterestYearDays, True, False, False)
             ' When no accrual table comes back, the method leaves without a message. The Finally
             ' block still closes the connection and re-enables the button.
             If dt Is Nothing Then
@@ -559,8 +563,8 @@ Public Class frmInterestCorrection
             row = dtInerestCorrection.NewRow
             row("Account") = lblAccountID.Text
             row("Date") = clsCommon.SystemSettings.CurrentDate
-            row("ValueDate") = dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("ToDate")
-            row("FromDate") = dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("FromDate")
+            row("ValueDate") = dsLookup.cmnInterestPeriods.Rows(Period)("ToDate")
+            row("FromDate") = dsLookup.cmnInterestPeriods.Rows(Period)("FromDate")
             row("Type") = Common.clsBankAccounts.InterestTransactionType.DebitInterest
             If dtInterest.Select("Type = " & 0).GetUpperBound(0) > -1 Then
                 ' The difference is the recalculated debit interest minus the absolute booked
@@ -582,8 +586,8 @@ Public Class frmInterestCorrection
             row = dtInerestCorrection.NewRow
             row("Account") = lblAccountID.Text
             row("Date") = clsCommon.SystemSettings.CurrentDate
-            row("ValueDate") = dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("ToDate")
-            row("FromDate") = dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("FromDate")
+            row("ValueDate") = dsLookup.cmnInterestPeriods.Rows(Period)("ToDate")
+            row("FromDate") = dsLookup.cmnInterestPeriods.Rows(Period)("FromDate")
             row("Type") = Common.clsBankAccounts.InterestTransactionType.ExcessFee
             If dtInterest.Select("Type = " & 2).GetUpperBound(0) > -1 Then
                 ' Type 2 in the booked sums is the excess fee. Its difference is taken against
@@ -601,8 +605,8 @@ Public Class frmInterestCorrection
             row = dtInerestCorrection.NewRow
             row("Account") = lblAccountID.Text
             row("Date") = clsCommon.SystemSettings.CurrentDate
-            row("ValueDate") = dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("ToDate")
-            row("FromDate") = dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("FromDate")
+            row("ValueDate") = dsLookup.cmnInterestPeriods.Rows(Period)("ToDate")
+            row("FromDate") = dsLookup.cmnInterestPeriods.Rows(Period)("FromDate")
             row("Type") = Common.clsBankAccounts.InterestTransactionType.CreditInterest
             If dtInterest.Select("Type = " & 1).GetUpperBound(0) > -1 Then
                 ' Type 1 in the booked sums is credit interest, compared with the recalculated
@@ -642,8 +646,8 @@ Public Class frmInterestCorrection
 
             cmdCheckExsiste.Parameters.Add("@Account", lblAccountID.Text)
             cmdCheckExsiste.Parameters.Add("@Date", clsCommon.SystemSettings.CurrentDate)
-            cmdCheckExsiste.Parameters.Add("@ValueDate", dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("ToDate"))
-            cmdCheckExsiste.Parameters.Add("@FromDate", dsLookup.cmnInterestPeriods.Rows(cmbPeriod.SelectedIndex)("FromDate"))
+            cmdCheckExsiste.Parameters.Add("@ValueDate", dsLookup.cmnInterestPeriods.Rows(Period)("ToDate"))
+            cmdCheckExsiste.Parameters.Add("@FromDate", dsLookup.cmnInterestPeriods.Rows(Period)("FromDate"))
             cmdCheckExsiste.Parameters.Add("@Type", GetType(Short))
             cmdCheckExsiste.Parameters.Add("@Amount", GetType(Double))
             cmdCheckExsiste.Parameters.Add("@FinalAmount", GetType(Integer))
