@@ -82,9 +82,8 @@ Public Class frmPrintToDefine
         '
         'btnClose
         '
-        Me.btnClose.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        Me.btnClose.Dock = DockStyle.Right
         Me.btnClose.DialogResult = DialogResult.OK
-        Me.btnClose.Location = New Point(612, 6)
         Me.btnClose.Size = New Size(80, 24)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.TabIndex = 1
