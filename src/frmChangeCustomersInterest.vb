@@ -182,10 +182,6 @@ Public Class frmChangeCustomersInterest
             Me.dsInterest.Tables("cmnCustomersInterest_SelectInterest").Columns("accountNo").ReadOnly = False
             Me.dsInterest.Tables("cmnCustomersInterest_SelectInterest").Columns("FinalAmount").ReadOnly = False
             prog.Visible = True
-            ' AcceptChanges runs before the loop below, so the loop's assignments to accountNo and
-            ' FinalAmount leave every loaded row Modified. GetChanges in btnSave_Click then
-            ' returns all of them, not only the rows the user edited.
-            dt_Sort.AcceptChanges()
             prog.Maximum = Me.dsInterest.Tables("cmnCustomersInterest_SelectInterest").Rows.Count
             Dim r As DataRow
             For Each r In Me.dsInterest.Tables("cmnCustomersInterest_SelectInterest").Rows
@@ -203,6 +199,9 @@ Public Class frmChangeCustomersInterest
                 ' this handler cannot re-enter.
                 Application.DoEvents()
             Next
+            ' Accepted after the loop's assignments to accountNo and FinalAmount, so GetChanges in
+            ' btnSave_Click returns only the rows the user edited.
+            dt_Sort.AcceptChanges()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
