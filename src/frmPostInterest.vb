@@ -1092,13 +1092,13 @@ Public Class frmPostInterest
                     If Db Then
                         If clsacc.GetLevelAcconts(clsacc.GetLevelCount(Transaction)).Select("Account=" & row.Item("InterestAccount"))(0).Item("Balance") >= 0 Then
                             cmd1.Parameters.Item("@InterestAccount").Value = row("InterestAccount")
-                            cmd1.Parameters.Item("@Type").Value = Common.clsBankAccounts.InterestTransactionType.DebitInterest
+                            cmd1.Parameters.Item("@Type").Value = row("Type")
                             cmd1.ExecuteNonQuery()
                             cmd.Parameters.Item("@Date").Value = row("LastDate")
                             cmd.Parameters.Item("@FinalAmount").Value = row("Amount")
                             cmd.Parameters.Item("@InterestAccount").Value = row("InterestAccount")
                             cmd.Parameters.Item("@HasFinalAmount").Value = 1
-                            cmd.Parameters("@Type").Value = Common.clsBankAccounts.InterestTransactionType.DebitInterest
+                            cmd.Parameters("@Type").Value = row("Type")
                             cmd.ExecuteNonQuery()
                         End If
                     End If
@@ -1141,15 +1141,16 @@ Public Class frmPostInterest
             cmd.Connection = cnPririnor
             cmd.Transaction = Transaction
             ' -1 means there is no header to reuse. After the duplicate check for a Final voucher
-            ' on this date, a new header and voucher number are taken. VNumber is ByVal, so the
-            ' new number reaches only the preview rows built here.
+            ' of this kind (its description) on this date, a new header and voucher number are
+            ' taken. VNumber is ByVal, so the new number reaches only the preview rows built here.
             If transID = -1 Then
                 Dim rResult As SqlClient.SqlDataReader
                 cmd.CommandText = "SELECT transId FROM AccTransactionHeader WHERE VoucherReference = @VoucherReference AND ReferenceType = @ReferenceType" _
-                & " And Status<>4 And VoucherDate=@VoucherDate"
+                & " And Status<>4 And VoucherDate=@VoucherDate And Description=@Description"
                 cmd.Parameters.AddWithValue("@VoucherReference", ID)
                 cmd.Parameters.AddWithValue("@ReferenceType", CInt(Common.clsCommon.InteresrReferenceType.Final))
                 cmd.Parameters.AddWithValue("@VoucherDate", Me.dtpToDate.Value.Date)
+                cmd.Parameters.AddWithValue("@Description", VoucherDescriptionsAr)
                 rResult = cmd.ExecuteReader()
                 If rResult.Read Then
                     MessageBox.Show("Voucher Exists")
