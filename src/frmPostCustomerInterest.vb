@@ -371,8 +371,9 @@ Public Class frmPostCustomerInterest
                 select_Cmd_HDR.Parameters("@Type").Value = Counter
                 select_Cmd_HDR.Parameters("@AccType").Value = Me.cmbAccType.SelectedValue
 
-                ' The chart-wide final amounts for this type are read once, before the account
-                ' loop, and then looked up per account by InterestAccount.
+                ' The chart-wide final amounts for this type are read before the account loop, and
+                ' again after each end-of-period balance check, and looked up per account by
+                ' InterestAccount.
                 da_HDR.Fill(dtResultHDR)
 
                 For Each Dataitem As DataRow In dtList.Rows
@@ -385,17 +386,17 @@ Public Class frmPostCustomerInterest
 
 
                         If dtResult.Rows.Count > 0 Then
+                            Dim IsCheckDrBalance, IsCheckCrBalance As Boolean
+
+                            ' Select(...)(0) throws if the chosen account type is missing from
+                            ' the lookup table, and the exception rolls the transaction back.
+                            IsCheckDrBalance = CBool(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("CheckDrBalance"))
+                            IsCheckCrBalance = CBool(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("CheckCrBalance"))
+
                             ' The header is created lazily. Its BegintDate, LastDate and TransID
                             ' come from the first account with rows and stand for the whole
                             ' voucher, including the description and the VoucherReference.
                             If Not bolHasValues Then
-
-                                Dim IsCheckDrBalance, IsCheckCrBalance As Boolean
-
-                                ' Select(...)(0) throws if the chosen account type is missing from
-                                ' the lookup table, and the exception rolls the transaction back.
-                                IsCheckDrBalance = CBool(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("CheckDrBalance"))
-                                IsCheckCrBalance = CBool(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("CheckCrBalance"))
 
                                 Select Case Counter
                                     Case 0
@@ -498,19 +499,21 @@ Public Class frmPostCustomerInterest
 
                                 bolHasValues = True
                                 PostTransaction = True
-                                If clsCommon.SystemSettings.CheckEndOfPeriod_DB_Balance_Posting Or clsCommon.SystemSettings.CheckEndOfPeriod_CR_Balance_Posting Then
+                            End If
+                            If clsCommon.SystemSettings.CheckEndOfPeriod_DB_Balance_Posting Or clsCommon.SystemSettings.CheckEndOfPeriod_CR_Balance_Posting Then
 
-                                    ' The balance check runs only when the header is created, on
-                                    ' the rows of that account. A failure, or an exception inside
-                                    ' it, returns False and rolls everything back.
-                                    If (IsCheckDrBalance Or IsCheckCrBalance) AndAlso CheckEndOfPeriodBalance(dtResult, CShort(Counter), IsCheckDrBalance, IsCheckCrBalance, Transaction) = False Then
+                                ' The balance check runs for each account, on its rows, and the final
+                                ' amounts it stores are read again. A failure, or an exception inside
+                                ' it, returns False and rolls everything back.
+                                If (IsCheckDrBalance Or IsCheckCrBalance) AndAlso CheckEndOfPeriodBalance(dtResult, CShort(Counter), IsCheckCrBalance, IsCheckDrBalance, Transaction) = False Then
 
-                                        MessageBox.Show("Checking credit balance failed")
+                                    MessageBox.Show("Checking credit balance failed")
 
-                                        Transaction.Rollback()
-                                        Exit Sub
-                                    End If
+                                    Transaction.Rollback()
+                                    Exit Sub
                                 End If
+                                dtResultHDR.Clear()
+                                da_HDR.Fill(dtResultHDR)
                             End If
                             If bolHasValues Then
 
@@ -1092,13 +1095,13 @@ Public Class frmPostCustomerInterest
                         If clsacc.GetLevelAcconts(clsacc.GetLevelCount(Transaction)).Select("Account=" & ItemRow("InterestAccount"))(0)("Balance") > 0 Then
 
                             ce.Parameters("@InterestAccount").Value = ItemRow("InterestAccount")
-                            ce.Parameters("@Type").Value = InterestTransactionType.DbInterest
+                            ce.Parameters("@Type").Value = Type
                             ce.ExecuteNonQuery()
 
                             ce2.Parameters("@Date").Value = ItemRow("LastDate")
                             ce2.Parameters("@FinalAmount").Value = ItemRow("Amount")
                             ce2.Parameters("@InterestAccount").Value = ItemRow("InterestAccount")
-                            ce2.Parameters("@Type").Value = InterestTransactionType.DbInterest
+                            ce2.Parameters("@Type").Value = Type
                             ce2.ExecuteNonQuery()
 
                         End If
@@ -1348,8 +1351,8 @@ Public Class frmPostCustomerInterest
     End Function
 
     ''' <summary>
-    ''' Marks every detail of the account and type as posted (status 2). When the header has no
-    ''' Status 1 details left, it also closes the header with ToDate = mDate.
+    ''' Marks the Status 1 details of the account and type in header HID as posted (status 2).
+    ''' When the header has no Status 1 details left, it also closes the header with ToDate = mDate.
     ''' </summary>
     Private Function UpdateHeaderRecord(ByVal InterestAccount As Integer, ByVal HID As Integer, ByVal mDate As Date, ByVal Type As Short, Optional ByVal Transaction As SqlTransaction = Nothing) As Boolean
         Dim ce As SqlCommand
@@ -1362,10 +1365,11 @@ Public Class frmPostCustomerInterest
             ce.Transaction = Transaction
 
             ' The connection must already be open: this update runs before the open check below.
-            ce.CommandText = "Update cmnCustomersInterestDetails Set status=2 where InterestAccount=@ID And Type=@Type"
+            ce.CommandText = "Update cmnCustomersInterestDetails Set status=2 where InterestAccount=@ID And Type=@Type And TransID=@HID And Status=1"
             ce.Parameters.Clear()
             ce.Parameters.Add("@ID", InterestAccount)
             ce.Parameters.Add("@Type", Type)
+            ce.Parameters.Add("@HID", HID)
             ce.ExecuteNonQuery()
 
             ce.Parameters.Clear()
