@@ -32,7 +32,23 @@ Public Class frmGeneralForm
         For Each cmb As ComboBox In combos
             SetField(cmb.Name, cmb)
         Next
+        HandleGridClicks(Me)
         MyBase.CreateHandle()
+    End Sub
+
+    ' Mono's DataGrid keeps its current cell for good once moving it fails, as it does when a bound
+    ' grid gets its first rows (the screens fill their grids' tables while bound), so a click could
+    ' no longer choose a cell to edit: each click on a grid first lets go of that state.
+    Private Sub HandleGridClicks(ByVal parent As Control)
+        For Each ctl As Control In parent.Controls
+            If TypeOf ctl Is DataGrid Then AddHandler ctl.MouseDown, AddressOf GridMouseDown
+            HandleGridClicks(ctl)
+        Next
+    End Sub
+
+    Private Sub GridMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim moving As Reflection.FieldInfo = GetType(DataGrid).GetField("setting_current_cell", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        If moving IsNot Nothing Then moving.SetValue(sender, False)
     End Sub
 
     Private Sub FindLookupCombos(ByVal parent As Control, ByVal combos As List(Of ComboBox))
