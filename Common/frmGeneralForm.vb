@@ -36,15 +36,18 @@ Public Class frmGeneralForm
         MyBase.CreateHandle()
     End Sub
 
-    ' Two faults of Mono's DataGrid, met by the grids of the screens:
+    ' Three faults of Mono's DataGrid, met by the grids of the screens:
     ' - a grid starts editing its current cell when it gets the focus; a read-only grid with no rows whose
     '   list allows new rows has no cell to edit there, and the failure ends the program. A read-only grid
     '   takes no new rows, so its list is told so as the grid gets the focus;
     ' - the view a grid shows does not report the first row its table ever gets, so a grid filled with one
-    '   row stays empty; the grid's list is refreshed when its table gets a first row.
+    '   row stays empty; the grid's list is refreshed when its table gets a first row;
+    ' - the grid keeps its current cell for good once moving it fails, as it does when a bound grid gets
+    '   its first rows, so a click could no longer choose a cell to edit: each click lets go of that state.
     Private Sub FindGrids(ByVal parent As Control)
         For Each ctl As Control In parent.Controls
             Dim grid As DataGrid = TryCast(ctl, DataGrid)
+            If grid IsNot Nothing Then AddHandler grid.MouseDown, AddressOf GridMouseDown
             If grid IsNot Nothing AndAlso grid.ReadOnly Then AddHandler grid.Enter, Sub()
                                                                                  If GridView(grid) IsNot Nothing Then GridView(grid).AllowNew = False
                                                                              End Sub
@@ -62,6 +65,11 @@ Public Class frmGeneralForm
         If grid.DataSource Is Nothing Then Return Nothing
         Return TryCast(CType(grid.BindingContext(grid.DataSource, grid.DataMember), CurrencyManager).List, DataView)
     End Function
+
+    Private Sub GridMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim moving As Reflection.FieldInfo = GetType(DataGrid).GetField("setting_current_cell", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        If moving IsNot Nothing Then moving.SetValue(sender, False)
+    End Sub
 
     Private Sub FindLookupCombos(ByVal parent As Control, ByVal combos As List(Of ComboBox))
         For Each ctl As Control In parent.Controls
