@@ -2,8 +2,6 @@
 ' the customers' accounts of each type hang under, and the market's own accounts.
 Public Class clsASEMarketAccounts
 
-    Private mConnection As SqlConnection
-
     ' cmnMarketAccounts.accountType of the customers' account nodes. Margin equals the margin portfolio
     ' type (prtPortfolioTypes, SystemSettings.MarginAccount_Type), which GetLocalAccountNode maps too.
     Public Enum CustomerAccounts
@@ -16,14 +14,7 @@ Public Class clsASEMarketAccounts
         ASE_MarginFeesIncome = 4
     End Enum
 
-    Public Property Connection() As SqlConnection
-        Get
-            Return mConnection
-        End Get
-        Set(ByVal Value As SqlConnection)
-            mConnection = Value
-        End Set
-    End Property
+    Public Property Connection As SqlConnection
 
     ' The customer's account of a type: the account under the type's mapped node whose AccountNumber is
     ' the customer's number (brkCustomers.AccountNumber); 0 when the customer has none. The further
@@ -35,7 +26,7 @@ Public Class clsASEMarketAccounts
             "WHERE (brkCustomers.ID = @Customer) AND (accAccounts.Parent = @Node) AND (accAccounts.IsNode = 0)")
         cmd.Parameters.Add("@Customer", SqlDbType.Int).Value = Customer
         cmd.Parameters.Add("@Node", SqlDbType.Int).Value = Node
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If dt.Rows.Count = 0 Then Return 0
         Return CInt(dt.Rows(0)("Account"))
     End Function
@@ -53,7 +44,7 @@ Public Class clsASEMarketAccounts
         cmd.CommandType = CommandType.StoredProcedure
         cmd.Parameters.Add("@market", SqlDbType.Int).Value = clsCommon.SystemSettings.ASE_Market
         cmd.Parameters.Add("@accountType", SqlDbType.Int).Value = AccountType
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)("Account")) Then Return 0
         Return CInt(dt.Rows(0)("Account"))
     End Function

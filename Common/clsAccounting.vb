@@ -4,7 +4,6 @@
 ' (accSuspendedAccounts), and the currency helpers (cmnCurrencies, cmnCurrencyRates).
 Public Class clsAccounting
 
-    Private mConnection As SqlConnection
     Private mChartOfAccounts As clsAccounts
     Private mAccountLength As Integer
     Private mAccountSeperator As String = "/"
@@ -96,14 +95,7 @@ Public Class clsAccounting
         MarginInterstFees = 120
     End Enum
 
-    Public Property Connection() As SqlConnection
-        Get
-            Return mConnection
-        End Get
-        Set(ByVal Value As SqlConnection)
-            mConnection = Value
-        End Set
-    End Property
+    Public Property Connection As SqlConnection
 
     Public Property ChartOfAccounts() As clsAccounts
         Get
@@ -172,7 +164,7 @@ Public Class clsAccounting
         cmd.Parameters.Add("@Chart", SqlDbType.Int).Value = ChartOfAccount
         cmd.Parameters.Add("@From", SqlDbType.DateTime).Value = New Date(Year, 1, 1)
         cmd.Parameters.Add("@To", SqlDbType.DateTime).Value = New Date(Year + 1, 1, 1)
-        Return CInt(GetScalar(mConnection, cmd, Transaction))
+        Return CInt(GetScalar(Connection, cmd, Transaction))
     End Function
 
     ' Writes a voucher header and returns its transId. A number already taken in the type, chart
@@ -185,7 +177,7 @@ Public Class clsAccounting
         cmd.Parameters.Add("@Number", SqlDbType.Int).Value = VoucherNumber
         cmd.Parameters.Add("@From", SqlDbType.DateTime).Value = New Date(VoucherDate.Year, 1, 1)
         cmd.Parameters.Add("@To", SqlDbType.DateTime).Value = New Date(VoucherDate.Year + 1, 1, 1)
-        If VoucherNumber <= 0 OrElse CInt(GetScalar(mConnection, cmd, Transaction)) > 0 Then
+        If VoucherNumber <= 0 OrElse CInt(GetScalar(Connection, cmd, Transaction)) > 0 Then
             VoucherNumber = GetVoucherNumber(VoucherType, ChartOfAccounts, VoucherDate.Year, VoucherDate, Transaction)
         End If
 
@@ -203,14 +195,14 @@ Public Class clsAccounting
         cmd.Parameters.Add("@Status", SqlDbType.Int).Value = Status
         cmd.Parameters.Add("@ReferenceType", SqlDbType.Int).Value = ReferenceType
         cmd.Parameters.Add("@Chart", SqlDbType.Int).Value = ChartOfAccounts
-        Return CInt(GetScalar(mConnection, cmd, Transaction))
+        Return CInt(GetScalar(Connection, cmd, Transaction))
     End Function
 
     ' The number stored on a voucher header; 0 when there is no such voucher.
     Public Function GetTransVoucherNumber(ByVal TransId As Integer, ByVal Transaction As SqlTransaction) As Integer
         Dim cmd As New SqlCommand("SELECT VoucherNumber FROM accTransactionHeader WHERE transId = @TransId")
         cmd.Parameters.Add("@TransId", SqlDbType.Int).Value = TransId
-        Dim value As Object = GetScalar(mConnection, cmd, Transaction)
+        Dim value As Object = GetScalar(Connection, cmd, Transaction)
         If value Is Nothing OrElse IsDBNull(value) Then Return 0
         Return CInt(value)
     End Function
@@ -221,7 +213,7 @@ Public Class clsAccounting
         Dim cmd As New SqlCommand("SELECT accAccounts.IsNode, accAccounts.AccountNo, cmnCurrencies.NumberOfDigits FROM accAccounts " & _
                                   "LEFT JOIN cmnCurrencies ON accAccounts.Currency = cmnCurrencies.Currency WHERE accAccounts.Account = @Account")
         cmd.Parameters.Add("@Account", SqlDbType.Int).Value = Account
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If dt.Rows.Count = 0 Then Throw New ApplicationException("Invalid Account: " & Account)
         If CBool(dt.Rows(0)("IsNode")) Then Throw New ApplicationException("The account " & dt.Rows(0)("AccountNo") & " is a node and takes no postings")
         Dim digits As Integer = clsCommon.SystemSettings.Curr_Degits
@@ -236,7 +228,7 @@ Public Class clsAccounting
         cmd.Parameters.Add("@DescriptionEn", SqlDbType.NVarChar, 500).Value = Memo(DescriptionEn)
         cmd.Parameters.Add("@Account", SqlDbType.Int).Value = Account
         cmd.Parameters.Add("@Rate", SqlDbType.Float).Value = CurrencyConversionRate
-        Return CInt(GetScalar(mConnection, cmd, Transaction))
+        Return CInt(GetScalar(Connection, cmd, Transaction))
     End Function
 
     ' The empty table PostAccountingTrans appends the blocked lines to.
@@ -260,7 +252,7 @@ Public Class clsAccounting
         cmd.Parameters.Add("@Account", SqlDbType.Int).Value = Account
         cmd.Parameters.Add("@OneWay", SqlDbType.Int).Value = CInt(SuspensionTypeEnum.Temporary_Suspension)
         cmd.Parameters.Add("@Side", SqlDbType.Int).Value = CInt(Side)
-        Return GetTable(mConnection, cmd, Transaction)
+        Return GetTable(Connection, cmd, Transaction)
     End Function
 
     ' Posts a voucher (header Status 2). False when it does not exist or its lines do not balance
@@ -270,13 +262,13 @@ Public Class clsAccounting
     Public Function PostAccountingTrans(ByVal TransId As Integer, ByVal Mode As Integer, ByVal Suspended As DataTable, ByVal Transaction As SqlTransaction, Optional ByVal Option5 As Boolean = True, Optional ByVal Option6 As Object = Nothing, Optional ByVal Option7 As Boolean = False) As Boolean
         Dim cmd As New SqlCommand("SELECT transId FROM accTransactionHeader WHERE transId = @TransId")
         cmd.Parameters.Add("@TransId", SqlDbType.Int).Value = TransId
-        If GetTable(mConnection, cmd, Transaction).Rows.Count = 0 Then Return False
+        If GetTable(Connection, cmd, Transaction).Rows.Count = 0 Then Return False
 
         cmd = New SqlCommand("SELECT accTransactionDetails.Account, accTransactionDetails.Amount, accTransactionDetails.Sign, accTransactionDetails.CurrencyConversionRate, " & _
                              "accAccounts.AccountNo, accAccounts.NameAr, accAccounts.NameEn FROM accTransactionDetails " & _
                              "LEFT JOIN accAccounts ON accTransactionDetails.Account = accAccounts.Account WHERE accTransactionDetails.transId = @TransId")
         cmd.Parameters.Add("@TransId", SqlDbType.Int).Value = TransId
-        Dim lines As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim lines As DataTable = GetTable(Connection, cmd, Transaction)
         Dim total As Double = 0
         For Each line As DataRow In lines.Rows
             total += CDbl(line("Amount")) * CInt(line("Sign")) * CDbl(line("CurrencyConversionRate"))
@@ -306,7 +298,7 @@ Public Class clsAccounting
         cmd = New SqlCommand("UPDATE accTransactionHeader SET Status = @Status WHERE transId = @TransId")
         cmd.Parameters.Add("@Status", SqlDbType.Int).Value = CInt(VoucherStatus.Posted)
         cmd.Parameters.Add("@TransId", SqlDbType.Int).Value = TransId
-        GetScalar(mConnection, cmd, Transaction)
+        GetScalar(Connection, cmd, Transaction)
         Return True
     End Function
 
@@ -316,7 +308,7 @@ Public Class clsAccounting
         Dim cmd As New SqlCommand("SELECT accAccounts.Currency, cmnCurrencies.Symbol FROM accAccounts " & _
                                   "LEFT JOIN cmnCurrencies ON accAccounts.Currency = cmnCurrencies.Currency WHERE accAccounts.Account = @Account")
         cmd.Parameters.Add("@Account", SqlDbType.Int).Value = Account
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If dt.Rows.Count = 0 Then Return Nothing
         Return dt.Rows(0)
     End Function
@@ -343,7 +335,7 @@ Public Class clsAccounting
     Public Function GetCurrencyDigits(ByVal Currency As Integer, Optional ByVal Transaction As SqlTransaction = Nothing) As Integer
         Dim cmd As New SqlCommand("SELECT NumberOfDigits FROM cmnCurrencies WHERE Currency = @Currency")
         cmd.Parameters.Add("@Currency", SqlDbType.Int).Value = Currency
-        Dim value As Object = GetScalar(mConnection, cmd, Transaction)
+        Dim value As Object = GetScalar(Connection, cmd, Transaction)
         If value Is Nothing OrElse IsDBNull(value) Then Return clsCommon.SystemSettings.Curr_Degits
         Return CInt(value)
     End Function
@@ -355,11 +347,11 @@ Public Class clsAccounting
         cmd.Parameters.Add("@Currency", SqlDbType.Int).Value = Currency
         cmd.Parameters.Add("@RateType", SqlDbType.Int).Value = CInt(RateType)
         cmd.Parameters.Add("@NextDay", SqlDbType.DateTime).Value = RateDate.Date.AddDays(1)
-        Dim value As Object = GetScalar(mConnection, cmd, Transaction)
+        Dim value As Object = GetScalar(Connection, cmd, Transaction)
         If value IsNot Nothing AndAlso Not IsDBNull(value) Then Return CDbl(value)
         cmd = New SqlCommand("SELECT MidConversionRate FROM cmnCurrencies WHERE Currency = @Currency")
         cmd.Parameters.Add("@Currency", SqlDbType.Int).Value = Currency
-        value = GetScalar(mConnection, cmd, Transaction)
+        value = GetScalar(Connection, cmd, Transaction)
         If value Is Nothing OrElse IsDBNull(value) Then Return 1
         Return CDbl(value)
     End Function

@@ -3,8 +3,6 @@
 ' (cmnCustomersInterest, from the node defaults in cmnCustomersInterestNodes).
 Public Class clsBankAccounts
 
-    Private mConnection As SqlConnection
-
     ' cmnCustomersInterestDetails.Type / cmnCustomerInterestCorrection.Type: the kind of an interest amount.
     Public Enum InterestTransactionType
         Debit = 0
@@ -34,14 +32,7 @@ Public Class clsBankAccounts
         DebitAndCreditInterest = 3
     End Enum
 
-    Public Property Connection() As SqlConnection
-        Get
-            Return mConnection
-        End Get
-        Set(ByVal Value As SqlConnection)
-            mConnection = Value
-        End Set
-    End Property
+    Public Property Connection As SqlConnection
 
     ' The interest of an account from FromDate to ToDate inclusive, one row: Account, DrInterest (the
     ' debit balance of each day * DebitRate / 100 / DrYearDays, summed), CrInterest (the same for the
@@ -96,7 +87,7 @@ Public Class clsBankAccounts
         Dim Days As Integer = Math.Max(CInt((ToDate.Date - FromDate.Date).TotalDays) + 1, 0)
         Dim Balances(Days - 1) As Double
         Dim Opening As Double
-        For Each r As DataRow In GetTable(mConnection, cmd, Transaction).Rows
+        For Each r As DataRow In GetTable(Connection, cmd, Transaction).Rows
             Dim Day As Integer = CInt((CDate(r(If(TradeDate, "VoucherDate", "DueDate"))).Date - FromDate.Date).TotalDays)
             If CInt(r("SysID")) = clsCommon.VoucherHeaderField.Interest Or CInt(r("SysID")) = clsVoucher.VoucherSystemIDs.InterestCorrection Then Day += 1
             Dim Amount As Double = CDbl(r("Amount")) * CInt(r("Sign"))
@@ -118,13 +109,13 @@ Public Class clsBankAccounts
     Private Function GetFacilities(ByVal Account As Integer) As DataTable
         Dim cmd As New SqlCommand("SELECT TOP 1 ID, HasFacilities, CreditLimit, ExcessInterest, FacilitiesBeginingDate, FacilitiesEndDate, Closed FROM cmnCustomersInterest WHERE (Account = @Account) ORDER BY ID")
         cmd.Parameters.Add("@Account", SqlDbType.Int).Value = Account
-        Dim dt As DataTable = GetTable(mConnection, cmd, Nothing)
+        Dim dt As DataTable = GetTable(Connection, cmd, Nothing)
         If dt.Rows.Count = 0 Then Return dt
         Dim ID As Integer = CInt(dt.Rows(0)("ID"))
         If Not CBool(dt.Rows(0)("HasFacilities")) Then dt.Rows.Clear()
         cmd = New SqlCommand("SELECT ID, CreditLimit, ExcessInterest, FacilitiesBeginingDate, FacilitiesEndDate, Closed FROM cmnCustomersInterestFacilities WHERE (CustomerInterestID = @ID) ORDER BY ID")
         cmd.Parameters.Add("@ID", SqlDbType.Int).Value = ID
-        For Each r As DataRow In GetTable(mConnection, cmd, Nothing).Rows
+        For Each r As DataRow In GetTable(Connection, cmd, Nothing).Rows
             dt.ImportRow(r)
         Next
         For Each r As DataRow In dt.Select()
@@ -156,7 +147,7 @@ Public Class clsBankAccounts
         ErrorCode = False
         Dim cmd As New SqlCommand("SELECT ID FROM cmnCustomersInterest WHERE (Account = @Account)")
         cmd.Parameters.Add("@Account", SqlDbType.Int).Value = Account
-        Dim Existing As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim Existing As DataTable = GetTable(Connection, cmd, Transaction)
         If Existing.Rows.Count = 0 Then
             cmd.CommandText = "INSERT INTO cmnCustomersInterest (InterestAccountType, Account, Type, CreditInterest, CrInterestYearDays, DebitInterest, DrInterestYearDays, " & _
                 "HasFacilities, CreditLimit, FacilitiesBeginingDate, FacilitiesEndDate, ExcessInterest, FacilitiesFees, Closed, SubAccount) " & _
@@ -181,7 +172,7 @@ Public Class clsBankAccounts
         cmd.Parameters.Add("@ExcessInterest", SqlDbType.Float).Value = ExcessInterest
         cmd.Parameters.Add("@FacilitiesFees", SqlDbType.Float).Value = Commission
         cmd.Parameters.Add("@SubAccount", SqlDbType.Int).Value = If(SubAccount = 0, CObj(DBNull.Value), SubAccount)
-        Execute(mConnection, cmd, Transaction)
+        Execute(Connection, cmd, Transaction)
     End Sub
 
     ' The interest type of a node's defaults (cmnCustomersInterestNodes.InterestType); -1 when it has none.
@@ -195,7 +186,7 @@ Public Class clsBankAccounts
     Public Function GetNodeInterestParameters(ByVal Node As Integer, ByVal Transaction As SqlTransaction) As DataTable
         Dim cmd As New SqlCommand("SELECT * FROM cmnCustomersInterestNodes WHERE (Node = @Node) ORDER BY ID")
         cmd.Parameters.Add("@Node", SqlDbType.Int).Value = Node
-        Return GetTable(mConnection, cmd, Transaction)
+        Return GetTable(Connection, cmd, Transaction)
     End Function
 
 End Class

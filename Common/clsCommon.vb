@@ -5,8 +5,6 @@ Public Class clsCommon
 
     Public Shared SystemSettings As New clsSystemSettings
 
-    Private mConnection As SqlConnection
-
     Public Enum FuturesSystemTypes
         FuturesHoldingFund = 0
         FuturesPortfolio = 1
@@ -50,14 +48,7 @@ Public Class clsCommon
         Suspended = 3
     End Enum
 
-    Public Property Connection() As SqlConnection
-        Get
-            Return mConnection
-        End Get
-        Set(ByVal Value As SqlConnection)
-            mConnection = Value
-        End Set
-    End Property
+    Public Property Connection As SqlConnection
 
     ' The connection string of the start's App.config, swapped and given the password as the screens do.
     Public Shared Function ConnectionString() As String
@@ -100,7 +91,7 @@ Public Class clsCommon
     Public Function GetSystemCurrentStatus(ByVal ForDate As Date, Optional ByVal Transaction As SqlTransaction = Nothing) As Integer
         Dim cmd As New SqlCommand("SELECT Status FROM cmnSystemDays WHERE SystemDate = @Date")
         cmd.Parameters.Add("@Date", SqlDbType.DateTime).Value = ForDate.Date
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If dt.Rows.Count = 0 Then Return 0
         Return CInt(dt.Rows(0)(0))
     End Function
@@ -108,7 +99,7 @@ Public Class clsCommon
     ' An empty table with the columns of a database table; identity columns come back AutoIncrement.
     Public Function GetTableSchema(ByVal TableName As String, Optional ByVal Transaction As SqlTransaction = Nothing) As DataTable
         Dim dt As New DataTable(TableName)
-        Dim cmd As New SqlCommand("SELECT * FROM " & TableName, mConnection, Transaction)
+        Dim cmd As New SqlCommand("SELECT * FROM " & TableName, Connection, Transaction)
         Dim da As New SqlDataAdapter(cmd)
         da.FillSchema(dt, SchemaType.Source)
         Return dt
@@ -120,7 +111,7 @@ Public Class clsCommon
         cmd.CommandType = CommandType.StoredProcedure
         cmd.Parameters.Add("@market", SqlDbType.Int).Value = MarketID
         cmd.Parameters.Add("@accountType", SqlDbType.Int).Value = AccountType
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If dt.Rows.Count = 0 Then Return 0
         Return CInt(dt.Rows(0)("Account"))
     End Function
@@ -129,7 +120,7 @@ Public Class clsCommon
     Public Function IsFutursPortfolioType(ByVal ParentNode As Integer, ByVal Transaction As SqlTransaction, ByVal CheckNode As Boolean) As Boolean
         Dim cmd As New SqlCommand("SELECT PorfolioType FROM prtPortfolioTypes WHERE Node = @Node AND IsFutures = 1")
         cmd.Parameters.Add("@Node", SqlDbType.Int).Value = ParentNode
-        Return GetTable(mConnection, cmd, Transaction).Rows.Count > 0
+        Return GetTable(Connection, cmd, Transaction).Rows.Count > 0
     End Function
 
     ' Key filter of the number boxes: True lets the key through. Digits and control keys always

@@ -1,21 +1,12 @@
 ' The currencies of cmnCurrencies.
 Public Class clsCurrencies
 
-    Private mConnection As SqlConnection
-
-    Public Property Connection() As SqlConnection
-        Get
-            Return mConnection
-        End Get
-        Set(ByVal Value As SqlConnection)
-            mConnection = Value
-        End Set
-    End Property
+    Public Property Connection As SqlConnection
 
     ' The currency id of a currency number (clsAccounting.GetCurrencyAccountNumber); 0 when
     ' cmnCurrencies has no such currency.
     Public Function GetCurrencyId(ByVal CurrencyNumber As Integer, Optional ByVal Transaction As SqlTransaction = Nothing, Optional ByVal Option3 As Boolean = False, Optional ByVal Option4 As String = "") As Integer
-        Dim cmd As New SqlCommand("SELECT Currency FROM cmnCurrencies WHERE Currency = @Currency", mConnection, Transaction)
+        Dim cmd As New SqlCommand("SELECT Currency FROM cmnCurrencies WHERE Currency = @Currency", Connection, Transaction)
         cmd.Parameters.Add("@Currency", SqlDbType.Int).Value = CurrencyNumber
         Dim dt As New DataTable
         Dim da As New SqlDataAdapter(cmd)

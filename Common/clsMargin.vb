@@ -6,21 +6,12 @@
 ' highest debit balance of the customer's margin account in the period.
 Public Class clsMargin
 
-    Private mConnection As SqlConnection
-
     Public Enum MarginInterestMode
         NoInterest = 0
         CustomerWise = 1
     End Enum
 
-    Public Property Connection() As SqlConnection
-        Get
-            Return mConnection
-        End Get
-        Set(ByVal Value As SqlConnection)
-            mConnection = Value
-        End Set
-    End Property
+    Public Property Connection As SqlConnection
 
     ' The margin customer's debit interest rate for the period from its trading volume; its present rate
     ' (cmnMarginCustomers.Interest) when no range holds the volume. The further arguments are accepted
@@ -30,7 +21,7 @@ Public Class clsMargin
         GetVolumes(Customer, FromDate, ToDate, DealVolume, NotDealVolume, Transaction)
         Dim cmd As New SqlCommand("SELECT Interest FROM cmnMarginCustomers WHERE (Customer = @Customer)")
         cmd.Parameters.Add("@Customer", SqlDbType.Int).Value = Customer
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         Return GetRangeRate(DealVolume + NotDealVolume, If(dt.Rows.Count = 0, 0, CDbl(dt.Rows(0)("Interest"))), Transaction)
     End Function
 
@@ -53,18 +44,18 @@ Public Class clsMargin
             dt.Columns.Add(Column, GetType(Double))
         Next
         Dim Market As New clsASEMarketAccounts
-        Market.Connection = mConnection
+        Market.Connection = Connection
         Dim Bank As New clsBankAccounts
-        Bank.Connection = mConnection
+        Bank.Connection = Connection
         Dim cmd As New SqlCommand("SELECT Customer, Interest FROM cmnMarginCustomers ORDER BY Customer")
-        For Each Customer As DataRow In GetTable(mConnection, cmd, Transaction).Rows
+        For Each Customer As DataRow In GetTable(Connection, cmd, Transaction).Rows
             Dim r As DataRow = dt.NewRow
             r("ID") = Customer("Customer")
             r("Account") = Market.GetCustomerAccount(CInt(Customer("Customer")), clsASEMarketAccounts.CustomerAccounts.Margin, Transaction)
             If r("Account") = 0 Then Continue For
             cmd = New SqlCommand("SELECT AccountNo, NameAr, NameEn FROM accAccounts WHERE (Account = @Account)")
             cmd.Parameters.Add("@Account", SqlDbType.Int).Value = r("Account")
-            Dim Acc As DataRow = GetTable(mConnection, cmd, Transaction).Rows(0)
+            Dim Acc As DataRow = GetTable(Connection, cmd, Transaction).Rows(0)
             r("AccountNumber") = Acc("AccountNo")
             r("AccountName") = If(clsCommon.SystemSettings.CurentLanguage = Utilities.clsLanguage.Language.Arabic, Acc("NameAr"), Acc("NameEn"))
             Dim DealVolume, NotDealVolume As Double
@@ -96,9 +87,9 @@ Public Class clsMargin
     Public Function GetInterestRebateLastCalculationDate(ByVal CurrentDate As Date, ByVal PortfolioType As Integer, ByVal Transaction As SqlTransaction) As Date
         Dim cmd As New SqlCommand("SELECT MAX(ToDate) FROM cmnInterestRebateCalculation WHERE (AccountType = @Type)")
         cmd.Parameters.Add("@Type", SqlDbType.Int).Value = PortfolioType
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If Not IsDBNull(dt.Rows(0)(0)) Then Return CDate(dt.Rows(0)(0)).Date
-        dt = GetTable(mConnection, New SqlCommand("SELECT MIN(VoucherDate) AS VoucherDate, MIN(DueDate) AS DueDate FROM accTransactionHeader"), Transaction)
+        dt = GetTable(Connection, New SqlCommand("SELECT MIN(VoucherDate) AS VoucherDate, MIN(DueDate) AS DueDate FROM accTransactionHeader"), Transaction)
         Dim First As Date = CurrentDate.Date
         For Each Value As Object In dt.Rows(0).ItemArray
             If Not IsDBNull(Value) AndAlso CDate(Value).Date < First Then First = CDate(Value).Date
@@ -115,7 +106,7 @@ Public Class clsMargin
         cmd.Parameters.Add("@ToNext", SqlDbType.DateTime).Value = ToDate.Date.AddDays(1)
         DealVolume = 0
         NotDealVolume = 0
-        For Each r As DataRow In GetTable(mConnection, cmd, Transaction).Rows
+        For Each r As DataRow In GetTable(Connection, cmd, Transaction).Rows
             If CBool(r("IsDeal")) Then DealVolume = CDbl(r("Volume")) Else NotDealVolume = CDbl(r("Volume"))
         Next
     End Sub
@@ -125,7 +116,7 @@ Public Class clsMargin
         Dim cmd As New SqlCommand("SELECT Rate FROM cmnInterestRebatesRanges WHERE (AccountType = @Type) AND (FromVolume <= @Volume) AND (ToVolume > @Volume)")
         cmd.Parameters.Add("@Type", SqlDbType.Int).Value = clsCommon.SystemSettings.MarginAccount_Type
         cmd.Parameters.Add("@Volume", SqlDbType.Float).Value = Volume
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If dt.Rows.Count = 0 Then Return Otherwise
         Return CDbl(dt.Rows(0)("Rate"))
     End Function
@@ -140,7 +131,7 @@ Public Class clsMargin
         cmd.Parameters.Add("@Account", SqlDbType.Int).Value = Account
         cmd.Parameters.Add("@FromDate", SqlDbType.DateTime).Value = FromDate.Date
         cmd.Parameters.Add("@ToNext", SqlDbType.DateTime).Value = ToDate.Date.AddDays(1)
-        Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+        Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
         If IsDBNull(dt.Rows(0)(0)) Then Return 0
         Return -CDbl(dt.Rows(0)(0))
     End Function

@@ -3,8 +3,6 @@
 Public Class clsSecurity
 
     Private mUserId As Integer
-    Private mConnection As SqlConnection
-
     Public Enum OpenClosedDayUserPermissions
         OpenClosedDay = 524288
     End Enum
@@ -30,17 +28,10 @@ Public Class clsSecurity
 
     Public Sub New(ByVal UserId As Integer, ByVal Connection As SqlConnection)
         mUserId = UserId
-        mConnection = Connection
+        Me.Connection = Connection
     End Sub
 
-    Public Property Connection() As SqlConnection
-        Get
-            Return mConnection
-        End Get
-        Set(ByVal Value As SqlConnection)
-            mConnection = Value
-        End Set
-    End Property
+    Public Property Connection As SqlConnection
 
     Public ReadOnly Property UserId() As Integer
         Get
@@ -54,7 +45,7 @@ Public Class clsSecurity
         cmd.Parameters.Add("@UserId", SqlDbType.Int).Value = mUserId
         cmd.Parameters.Add("@ProcedureId", SqlDbType.Int).Value = ProcedureId
         cmd.Parameters.Add("@PermissionType", SqlDbType.Int).Value = PermissionType
-        If GetTable(mConnection, cmd, Transaction).Rows.Count > 0 Then Return True
+        If GetTable(Connection, cmd, Transaction).Rows.Count > 0 Then Return True
         Message = "You have no permission for this operation"
         Return False
     End Function
@@ -70,7 +61,7 @@ Public Class clsSecurity
         cmd.Parameters.Add("@UserId", SqlDbType.Int).Value = User.UserId
         cmd.Parameters.Add("@LogDate", SqlDbType.DateTime).Value = Now
         cmd.Parameters.Add("@Action", SqlDbType.NVarChar, 128).Value = IIf(Screen.Tag Is Nothing OrElse CStr(Screen.Tag) = "", Screen.Name, Screen.Tag)
-        Execute(mConnection, cmd, Transaction)
+        Execute(Connection, cmd, Transaction)
     End Sub
 
     ' Logs a copy of a row of a table with the operation done on it (0 insert, 1 update); False when it fails.
@@ -87,7 +78,7 @@ Public Class clsSecurity
             cmd.Parameters.Add("@RecordId", SqlDbType.Int).Value = Row(IdColumn)
             cmd.Parameters.Add("@Operation", SqlDbType.Int).Value = Operation
             cmd.Parameters.Add("@RowData", SqlDbType.NVarChar, -1).Value = String.Join("; ", values.ToArray())
-            Execute(mConnection, cmd, Transaction)
+            Execute(Connection, cmd, Transaction)
             Return True
         Catch ex As Exception
             Return False
@@ -99,7 +90,7 @@ Public Class clsSecurity
         Try
             Dim cmd As New SqlCommand("SELECT * FROM " & TableName & " WHERE " & IdColumn & " = @ID")
             cmd.Parameters.Add("@ID", SqlDbType.Int).Value = RecordId
-            Dim dt As DataTable = GetTable(mConnection, cmd, Transaction)
+            Dim dt As DataTable = GetTable(Connection, cmd, Transaction)
             Return dt.Rows.Count > 0 AndAlso AddEntryLogFile(UserId, TableName, dt.Rows(0), IdColumn, Operation, Transaction)
         Catch ex As Exception
             Return False
