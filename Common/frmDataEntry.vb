@@ -372,20 +372,11 @@ Public Class frmDataEntry
     ' whose ID is the first column of its first row. With no row: First and Last mean the table is
     ' empty, so nothing is shown; Previous and Next keep the shown record. Both raise NoRecordFound.
     Private Sub Navigate(ByVal procedure As String, ByVal passCurrentId As Boolean)
-        Dim blnOpened As Boolean
         Try
-            Dim cmd As New SqlCommand(procedure, cnData)
+            Dim cmd As New SqlCommand(procedure)
             cmd.CommandType = CommandType.StoredProcedure
             If passCurrentId Then cmd.Parameters.AddWithValue("@ID", CurrentId())
-            If cnData.State = ConnectionState.Closed Then
-                cnData.Open()
-                blnOpened = True
-            End If
-            Dim result As Object = cmd.ExecuteScalar()
-            If blnOpened Then
-                cnData.Close()
-                blnOpened = False
-            End If
+            Dim result As Object = GetScalar(cnData, cmd, Nothing)
             If result Is Nothing OrElse IsDBNull(result) Then
                 If Not passCurrentId Then ShowNoRecord() Else RaiseEvent NoRecordFound()
             Else
@@ -393,8 +384,6 @@ Public Class frmDataEntry
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-        Finally
-            If blnOpened Then cnData.Close()
         End Try
     End Sub
 
