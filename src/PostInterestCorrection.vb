@@ -625,9 +625,9 @@ Public Class PostInterestCorrection
                     End If
                     If CloseddFlag Then
                         If clsCommon.SystemSettings.CurentLanguage = clsLanguage.Language.Arabic Then
-                            StrError = "يوجد حركات على حسابات مغلقة" & vbCrLf
+                            StrError += "يوجد حركات على حسابات مغلقة" & vbCrLf
                         Else
-                            StrError = "Transactions on a closed acccounts found" & vbCrLf
+                            StrError += "Transactions on a closed acccounts found" & vbCrLf
                         End If
                     End If
                     If Not StrError Is Nothing Then
