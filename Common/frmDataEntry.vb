@@ -635,9 +635,9 @@ Public Class frmDataEntry
             If blnAfterSaveTransaction Then
                 Dim Cancel As Boolean = False
                 RaiseEvent RecordUpdatedWithTransaction(id, mode, tr, Cancel)
-                ' A handler that neither committed nor rolled back failed (or cancelled).
-                If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then
-                    tr.Rollback()
+                ' A handler that cancelled, or neither committed nor rolled back, failed.
+                If Cancel OrElse tr.Connection IsNot Nothing Then
+                    If tr.Connection IsNot Nothing Then tr.Rollback()
                     Return False
                 End If
                 table.AcceptChanges()

@@ -265,7 +265,7 @@ Partial Class frmCustomersInterest
                     ' saved.
                     lblAccountID.Text = clsacc.GetAccountId(txtAccount.Text)
                     lblAccountName.Text = clsacc.GetAccountName(Val(lblAccountID.Text))
-                    Dim ch() As String = Split(txtAccount.Text, "/")
+                    Dim ch() As String = Split(txtAccount.Text, clsCommon.SystemSettings.AccountSeperator)
                     Dim os As String
                     Dim i As Integer
                     For i = 1 To clsCommon.SystemSettings.AccountLength
@@ -321,7 +321,7 @@ Partial Class frmCustomersInterest
                     ' sub account.
                     lblSubAccountID.Text = clsacc.GetAccountId(txtSubAccount.Text)
                     lblSubAccName.Text = clsacc.GetAccountName(Val(lblSubAccountID.Text))
-                    Dim ch() As String = Split(txtSubAccount.Text, "/")
+                    Dim ch() As String = Split(txtSubAccount.Text, clsCommon.SystemSettings.AccountSeperator)
                     Dim os As String
                     Dim i As Integer
                     For i = 1 To clsCommon.SystemSettings.AccountLength
@@ -388,7 +388,7 @@ Partial Class frmCustomersInterest
                 lblSubAccName.Text = clsacc.GetAccountName(CInt(lblSubAccountID.Text))
                 CustomerSubAccountCurrency = cur.GetCurrencyId(acg.GetCurrencyAccountNumber(CInt(lblSubAccountID.Text)))
                 Me.lblSubAccSymbol.Text = cls_Acng.GetCurrencySymbol(lblSubAccountID.Text)
-                ch = Split(txtAccount.Text, clsCommon.SystemSettings.AccountSeperator)
+                ch = Split(txtSubAccount.Text, clsCommon.SystemSettings.AccountSeperator)
 
                 For i = 1 To clsCommon.SystemSettings.AccountLength
                     os += "0"
@@ -853,6 +853,8 @@ Partial Class frmCustomersInterest
             OriginalLine = Val(txtCreditLimit.Text)
             OriginalEx = Val(txtExcessFees.Text)
         Catch exp As Exception
+            Cancel = True
+            If Not Transaction.Connection Is Nothing Then Transaction.Rollback()
             MessageBox.Show(exp.Message)
         End Try
     End Sub
@@ -862,7 +864,7 @@ Partial Class frmCustomersInterest
 #Region " Functions "
     ''' <summary>
     ''' If the node has no row, every bound is set to -1, which BeforeSave reads as "no limit". A
-    ''' NULL column makes CDbl raise, so the message is shown and the earlier bounds stay.
+    ''' NULL column makes CDbl raise, so the message is shown and every bound is set to -1.
     ''' </summary>
     Private Sub GetInterestRanges(ByVal nodeId As Integer)
         Try
@@ -891,6 +893,12 @@ Partial Class frmCustomersInterest
                 MinExCommission = CDbl(dt.Rows(0)("MinExCommission"))
             End If
         Catch exp As Exception
+            MaxDrInt = -1
+            MinDrInt = -1
+            MaxCrInt = -1
+            MinCrInt = -1
+            MaxExCommission = -1
+            MinExCommission = -1
             MessageBox.Show(exp.Message)
         End Try
     End Sub
