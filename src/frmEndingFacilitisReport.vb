@@ -110,11 +110,18 @@ Public Class frmEndingFacilitisReport
 
             If Me.chkToPrinter.Checked Then
                 rp.PrintToPrinter(1, False, 0, 0)
+                rp.Close()
+                rp.Dispose()
             Else
 
 
                 CrystalReportViewer1.DisplayGroupTree = False
+                Dim oldRp As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
                 CrystalReportViewer1.ReportSource = rp
+                If oldRp IsNot Nothing Then
+                    oldRp.Close()
+                    oldRp.Dispose()
+                End If
             End If
 
             ' Logged only when the report was shown or printed, since any exception skips this.

@@ -247,9 +247,16 @@ Public Class frmInterestReport
             If chkToPrinter.Checked Then
                 ' This prints one copy without collation; the page range 0 to 0 means all pages.
                 rptDoc.PrintToPrinter(1, False, 0, 0)
+                rptDoc.Close()
+                rptDoc.Dispose()
             Else
                 Me.CrystalReportViewer1.DisplayGroupTree = False
+                Dim oldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 Me.CrystalReportViewer1.ReportSource = rptDoc
+                If oldRpt IsNot Nothing Then
+                    oldRpt.Close()
+                    oldRpt.Dispose()
+                End If
             End If
             Me.dsReports.Tables("cmnCustomersInterest").Clear()
             CommonUser.AddLogFile(Me, CommonUser, Nothing)

@@ -318,9 +318,16 @@ Public Class frmPostedInterestReport
             rpt.DataDefinition.FormulaFields("NoDigits").Text = CurrencyDig
             If chkToPrinter.Checked Then
                 rpt.PrintToPrinter(1, False, 0, 0)
+                rpt.Close()
+                rpt.Dispose()
             Else
                 CrystalReportViewer1.DisplayGroupTree = False
+                Dim oldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 CrystalReportViewer1.ReportSource = rpt
+                If oldRpt IsNot Nothing Then
+                    oldRpt.Close()
+                    oldRpt.Dispose()
+                End If
             End If
             dsReports.Tables(rptName).Clear()
             ' The log entry is written only when the report completes without an exception.

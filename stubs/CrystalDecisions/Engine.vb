@@ -38,6 +38,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Next
         End Sub
 
+        ' Releases the data handed to the report.
+        Public Sub Close()
+            mDatabase.Tables.Clear()
+        End Sub
+
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
             Console.Out.Write(ToText())
             Console.Out.Flush()
@@ -121,6 +126,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Return mItems(name)
             End Get
         End Property
+
+        Friend Sub Clear()
+            mItems.Clear()
+        End Sub
 
         ' The data tables handed to the report, in the order they were set.
         Friend ReadOnly Property Data() As List(Of DataTable)
