@@ -152,6 +152,8 @@ Partial Public Class frmInterestAccountTypes
             ' exists.
             If currentPosition <> -1 Then
                 btnNodes.Enabled = True
+            Else
+                btnNodes.Enabled = False
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
