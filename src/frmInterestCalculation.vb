@@ -75,10 +75,7 @@ Partial Public Class frmInterestCalculation
                     End If
 
                 Else
-                    If dr("AccountIsNode") = False Or dr("CreateChildAccout") = True Then
-                        MessageBox.Show("Please Perform Account Mapping First")
-                        dr.Close()
-                    End If
+                    MessageBox.Show("Please Perform Account Mapping First")
                 End If
                 dr.Close()
                 Me.cnPririnor.Close()
@@ -212,9 +209,10 @@ Partial Public Class frmInterestCalculation
                 Dim drAcc As SqlClient.SqlDataReader = cmdAcc.ExecuteReader
                 If drAcc.Read Then
                     If drAcc("LastDate") Is DBNull.Value Then
-                        ' With no closed header the volume period runs from the 2nd of the
-                        ' to-date's month, because AddDays(1) is applied to this date as well.
-                        dtStartDate = New Date(dtpToDate.Value.Year, dtpToDate.Value.Month, 1)
+                        ' With no closed header the volume period runs from the 1st of the
+                        ' to-date's month; the day before is kept because AddDays(1) is applied
+                        ' to this date as well.
+                        dtStartDate = New Date(dtpToDate.Value.Year, dtpToDate.Value.Month, 1).AddDays(-1)
                     Else
                         ' dtStartDate keeps the last ToDate itself; the period passed to the
                         ' volume rate adds one day. A last ToDate of 30 April gives 1 May up to
@@ -886,7 +884,8 @@ Partial Public Class frmInterestCalculation
     ''' Returns the ID of the header that already has non-voided details dated mDate for the account
     ''' type, or -1 when there is none. Status receives that group's detail status. There is no
     ''' ORDER BY, so when several statuses exist, which one is read first is not fixed. Opens the
-    ''' connection only if it is closed and closes only what it opened. Returns 0 after an error.
+    ''' connection only if it is closed and closes only what it opened. Returns 0, with
+    ''' Status 4, after an error.
     ''' </summary>
     Private Function CheckCalculatedInterest(ByRef Status As Int16, ByVal mDate As Date, ByVal AccountType As Integer, Optional ByVal Transaction As SqlClient.SqlTransaction = Nothing) As Integer
         Dim OpendConn As Boolean
@@ -917,6 +916,7 @@ Partial Public Class frmInterestCalculation
             dr.Close()
             Return ID
         Catch ex As Exception
+            Status = 4
             MessageBox.Show(ex.Message)
         Finally
             If OpendConn Then
@@ -1277,6 +1277,7 @@ Partial Public Class frmInterestCalculation
                             logRow("DESCRIPTIONEn") = DescEn
                             logRow("Account") = InterestProfit
                             logRow("CurrencyConversionRate") = interestDetailRow("MidConversionRate")
+                            voucherRow = dtDETTrans.NewRow
                             voucherRow("VoucherDate") = Me.dtpToDate.Value.Date
                             voucherRow("VoucherNumber") = JournalNumber
                             voucherRow("DueDate") = Me.dtpToDate.Value.Date
@@ -1455,9 +1456,9 @@ Partial Public Class frmInterestCalculation
                 End If
                 If closed = True Then
                     If Common.clsCommon.SystemSettings.CurentLanguage = Utilities.clsLanguage.Language.Arabic Then
-                        ErrorMsg2 = "يوجد حركات على حسابات مغلقة" & vbCrLf
+                        ErrorMsg2 = ErrorMsg2 & "يوجد حركات على حسابات مغلقة" & vbCrLf
                     Else
-                        ErrorMsg2 = "Transactions on a closed acccounts found" & vbCrLf
+                        ErrorMsg2 = ErrorMsg2 & "Transactions on a closed acccounts found" & vbCrLf
                     End If
 
                 End If
