@@ -255,6 +255,8 @@ Partial Public Class frmInterestNodes
                     IsNode = clsacc.IsNode(txtNode.Text)
                 Catch ex As Exception
                     MessageBox.Show("Invalid Account")
+                    lblNodeName.Text = ""
+                    lblNodeID.Text = "0"
                     Exit Sub
                 End Try
                 If IsNode Then
@@ -296,7 +298,7 @@ Partial Public Class frmInterestNodes
             Dim Browser As New frmBrowser
             Dim width() As Integer = {300, 0, 0, 0, 0, 0, 0, 0, 125, 0, 0, 0, 0, 0}
             ds = clsacc.GetDataset
-            dt = ds.Tables("level" & clsacc.GetLevelCount(Nothing) - 2).Clone
+            dt = ds.Tables("level" & clsacc.GetLevelCount(Nothing) - 1).Clone
             Dim row As DataRow
             For Each row In ds.Tables("level" & clsacc.GetLevelCount(Nothing) - 1).Rows()
                 dt.ImportRow(row)
@@ -338,6 +340,9 @@ Partial Public Class frmInterestNodes
             erProv.SetError(txtCrDays, "")
             erProv.SetError(txtDefaultExcessInterest, "")
             erProv.SetError(txtDefaultExcessInterest, "")
+            erProv.SetError(txtMinDbInt, "")
+            erProv.SetError(txtMinCrInt, "")
+            erProv.SetError(txtMinExCom, "")
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -530,6 +535,7 @@ Partial Public Class frmInterestNodes
                 End If
             End If
         Catch ex As Exception
+            Cancel = True
             MessageBox.Show(ex.Message)
         End Try
     End Sub
