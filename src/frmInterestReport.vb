@@ -54,6 +54,7 @@ Public Class frmInterestReport
     End Sub
     Private Sub txtAccount_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAccount.Leave
         Try
+            AccountID = 0
             If Me.txtAccount.Text = "" Then
                 lblAccountName.Text = ""
                 lblAccSymbol.Text = ""
@@ -182,7 +183,9 @@ Public Class frmInterestReport
                 Me.daReports.SelectCommand.Parameters.Add("@Account", AccountID)
             End If
             Me.daReports.SelectCommand.CommandText = strSQLCommand
-            ' Fill appends to the table, which is why it is cleared after the report is produced.
+            ' Fill appends to the table, which is why it is cleared before the fill and after the
+            ' report is produced.
+            Me.dsReports.Tables("cmnCustomersInterest").Clear()
             Me.daReports.Fill(dsReports.cmnCustomersInterest)
 
             Dim selCom As New SqlCommand
@@ -278,6 +281,7 @@ Public Class frmInterestReport
             ' chosen type.
             txtAccount.Text = ""
             txtAccount.Enabled = False
+            AccountID = 0
             lblAccSymbol.Text = ""
             lblAccountName.Text = ""
         End If
