@@ -436,7 +436,7 @@ Public Class frmPostCustomerInterest
                                         Description = "عمولات التجاوز لمجموعة عملاء المحتسبة من تاريخ " & dtResult.Rows(0)("BegintDate") & " الى تاريخ " & dtResult.Rows(0)("LastDate") & " - " & _
                                         Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("NameAr")
                                         DescriptionEn = "Credit Commission For number of customers From Date " & dtResult.Rows(0)("BegintDate") & " To Date " & dtResult.Rows(0)("LastDate") & " - " & _
-                                        Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("NameAr")
+                                        Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("NameEn")
 
                                         ' Commission needs both ExcessAccount and
                                         ' TempExcessAccount. Without them, all earlier types are
@@ -861,9 +861,9 @@ Public Class frmPostCustomerInterest
                 End If
                 If ClosedAccountsFound Then
                     If clsCommon.SystemSettings.CurentLanguage = clsLanguage.Language.Arabic Then
-                        SuspendedMessages = "يوجد حركات على حسابات مغلقة" & vbCrLf
+                        SuspendedMessages += "يوجد حركات على حسابات مغلقة" & vbCrLf
                     Else
-                        SuspendedMessages = "Transactions on a closed acccounts found" & vbCrLf
+                        SuspendedMessages += "Transactions on a closed acccounts found" & vbCrLf
                     End If
                 End If
                 If Not SuspendedMessages Is Nothing Then
@@ -947,7 +947,7 @@ Public Class frmPostCustomerInterest
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-            Transaction.Rollback()
+            If Not Transaction Is Nothing Then Transaction.Rollback()
         Finally
             cnPririnor.Close()
             btnVoucher.Enabled = True
@@ -1133,6 +1133,7 @@ Public Class frmPostCustomerInterest
 
         Dim DetailID As Integer
         Dim Sign As Short
+        Dim NewHeader As Boolean
 
         Try
             cmd = New SqlCommand
@@ -1154,6 +1155,7 @@ Public Class frmPostCustomerInterest
             ' -1 asks for a new header with its own voucher number. Any other value is an existing
             ' header that is reused, and VNumber then stays as the caller passed it.
             If transID = -1 Then
+                NewHeader = True
                 VNumber = acc.GetVoucherNumber(4, clsCommon.SystemSettings.DefaultChartOfAccount, clsCommon.SystemSettings.CurrentDate.Year, clsCommon.SystemSettings.CurrentDate, Transaction)
                 transID = acc.AddTransactionHeader(clsCommon.SystemSettings.CurrentDate, 4, VNumber, clsCommon.SystemSettings.CurrentDate, 101, HeaderDescription, HeaderDescriptionEn, 1, clsCommon.SystemSettings.DefaultChartOfAccount, ID, 103, Transaction)
             Else
@@ -1165,26 +1167,28 @@ Public Class frmPostCustomerInterest
             Dim voucherNo As Integer = acc.GetTransVoucherNumber(transID, Transaction)
             'Generate Voucher Body
             'Add PrePost Header
-            HeaderRow = dtHeaderLog.NewRow
-            HeaderRow.Table.Columns.Item("transId").AutoIncrement = False
-            HeaderRow("transId") = transID
-            HeaderRow("VoucherDate") = clsCommon.SystemSettings.CurrentDate
-            HeaderRow("VoucherType") = 4
-            HeaderRow("VoucherNumber") = voucherNo
-            HeaderRow("DueDate") = clsCommon.SystemSettings.CurrentDate
-            HeaderRow("SysID") = 101
-            HeaderRow("Description") = HeaderDescription
-            HeaderRow("DescriptionEn") = HeaderDescriptionEn
-            HeaderRow("VoucherReference") = ID
-            HeaderRow("Status") = 2
-            HeaderRow("ReferenceType") = 103
-            HeaderRow("chartOfAccounts") = cmbChartOfAccounts.SelectedValue
-            dtHeaderLog.Rows.Add(HeaderRow)
+            If NewHeader Then
+                HeaderRow = dtHeaderLog.NewRow
+                HeaderRow.Table.Columns.Item("transId").AutoIncrement = False
+                HeaderRow("transId") = transID
+                HeaderRow("VoucherDate") = clsCommon.SystemSettings.CurrentDate
+                HeaderRow("VoucherType") = 4
+                HeaderRow("VoucherNumber") = voucherNo
+                HeaderRow("DueDate") = clsCommon.SystemSettings.CurrentDate
+                HeaderRow("SysID") = 101
+                HeaderRow("Description") = HeaderDescription
+                HeaderRow("DescriptionEn") = HeaderDescriptionEn
+                HeaderRow("VoucherReference") = ID
+                HeaderRow("Status") = 2
+                HeaderRow("ReferenceType") = 103
+                HeaderRow("chartOfAccounts") = cmbChartOfAccounts.SelectedValue
+                dtHeaderLog.Rows.Add(HeaderRow)
 
 
-            PreVoucherRow = dtVouchers.NewRow
-            PreVoucherRow("ID") = transID
-            dtVouchers.Rows.Add(PreVoucherRow)
+                PreVoucherRow = dtVouchers.NewRow
+                PreVoucherRow("ID") = transID
+                dtVouchers.Rows.Add(PreVoucherRow)
+            End If
 
 
             ' The sign rule is the same as for the customer lines. Each amount is rounded before
