@@ -54,6 +54,7 @@ Public Class frmPostedInterestReport
 
     Private Sub txtAccount_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAccount.Leave
         Try
+            AccountID = 0
             If txtAccount.Text = "" Then
                 lblAccountName.Text = ""
                 lblAccSymbol.Text = ""
@@ -191,8 +192,8 @@ Public Class frmPostedInterestReport
                 End If
                 If chkCustomer.Checked Then
                     cmdText &= "AND cmnCustomersInterestDetails.InterestAccount=@Account "
-                    ' @Account is added only when the query text uses it. AccountID comes from the
-                    ' last accepted txtAccount_Leave.
+                    ' @Account is added only when the query text uses it. AccountID is set by
+                    ' txtAccount_Leave and is 0 when no account is accepted.
                     da.SelectCommand.Parameters.Add("@Account", AccountID)
                 End If
                 cmdText &= "AND cmnCustomersInterestDetails.Date Between @Date And @ToDate "
@@ -234,8 +235,9 @@ Public Class frmPostedInterestReport
             End If
             da.SelectCommand.CommandText = cmdText
 
-            ' Fill appends to an existing table. The Clear after the report runs keeps one run's
-            ' rows out of the next.
+            ' Fill appends to an existing table. The Clear here and after the report runs keeps
+            ' one run's rows out of the next.
+            If dsReports.Tables.Contains(rptName) Then dsReports.Tables(rptName).Clear()
             da.Fill(dsReports, rptName)
             prog.Visible = True
             prog.Value = 0
@@ -363,6 +365,7 @@ Public Class frmPostedInterestReport
             ' filter.
             txtAccount.Text = ""
             txtAccount.Enabled = False
+            AccountID = 0
             lblAccSymbol.Text = ""
             lblAccountName.Text = ""
         End If
