@@ -58,6 +58,7 @@ Partial Public Class frmRebatesCalculation
     ''' </summary>
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim tr As SqlTransaction
+        btnOk.Enabled = False
         Try
             ' Status 2 makes the system read-only. Work goes ahead only if settings allow opening
             ' a closed day, back-dated entries are not limited to international transfers, and the
@@ -381,9 +382,9 @@ Partial Public Class frmRebatesCalculation
                     End If
                     If ClosedAccount_Existence Then
                         If clsCommon.SystemSettings.CurentLanguage = Utilities.clsLanguage.Language.Arabic Then
-                            strMsg = "يوجد حركات على حسابات مغلقة" & vbCrLf
+                            strMsg &= "يوجد حركات على حسابات مغلقة" & vbCrLf
                         Else
-                            strMsg = "Transactions on a closed acccounts found" & vbCrLf
+                            strMsg &= "Transactions on a closed acccounts found" & vbCrLf
                         End If
                     End If
                     ' strMsg is still Nothing only when neither frozen nor closed accounts were
@@ -466,6 +467,7 @@ Partial Public Class frmRebatesCalculation
             ' Runs on every exit path, including the early Exit Sub calls, so the connection never
             ' stays open.
             cnPririnor.Close()
+            btnOk.Enabled = True
         End Try
     End Sub
 
