@@ -797,9 +797,9 @@ Public Class frmPostInterest
                 End If
                 If ErrorEntriesHasClosed Then
                     If clsCommon.SystemSettings.CurentLanguage = Utilities.clsLanguage.Language.Arabic Then
-                        ErrorMessage = "يوجد حركات على حسابات مغلقة" & vbCrLf
+                        ErrorMessage &= "يوجد حركات على حسابات مغلقة" & vbCrLf
                     Else
-                        ErrorMessage = "Transactions on a closed acccounts found" & vbCrLf
+                        ErrorMessage &= "Transactions on a closed acccounts found" & vbCrLf
                     End If
                 End If
 
