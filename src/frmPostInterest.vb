@@ -1123,6 +1123,7 @@ Public Class frmPostInterest
         Dim VoucherDescriptionsEn As String
         Dim result As Integer
         Dim GetTempTransactionNUmber As Boolean
+        Dim NewHeader As Boolean
         Try
             Dim cmd As New SqlClient.SqlCommand
 
@@ -1144,6 +1145,7 @@ Public Class frmPostInterest
             ' of this kind (its description) on this date, a new header and voucher number are
             ' taken. VNumber is ByVal, so the new number reaches only the preview rows built here.
             If transID = -1 Then
+                NewHeader = True
                 Dim rResult As SqlClient.SqlDataReader
                 cmd.CommandText = "SELECT transId FROM AccTransactionHeader WHERE VoucherReference = @VoucherReference AND ReferenceType = @ReferenceType" _
                 & " And Status<>4 And VoucherDate=@VoucherDate And Description=@Description"
@@ -1172,25 +1174,27 @@ Public Class frmPostInterest
                 cmd.ExecuteNonQuery()
             End If
 
-            Dim VoucherNumber As Integer = acc.GetTransVoucherNumber(transID, Transaction)
-            Dim rowTransID As DataRow = dtHeaderLog.NewRow
-            rowTransID.Table.Columns("transId").AutoIncrement = False
-            rowTransID("transId") = transID
-            rowTransID("VoucherDate") = DateValue(Me.dtpToDate.Value.Date)
-            rowTransID("VoucherType") = Common.clsAccounting.VoucherTypes.AutoVoucher
-            rowTransID("VoucherNumber") = VoucherNumber
-            rowTransID("DueDate") = DateValue(Me.dtpToDate.Value.Date)
-            rowTransID("SysID") = 101
-            rowTransID("Description") = VoucherDescriptionsAr
-            rowTransID("DescriptionEn") = VoucherDescriptionsEn
-            rowTransID("VoucherReference") = ID
-            rowTransID("Status") = 2
-            rowTransID("ReferenceType") = Common.clsCommon.InteresrReferenceType.Final
-            rowTransID("chartOfAccounts") = cmbChartOfAccounts.SelectedValue
-            dtHeaderLog.Rows.Add(rowTransID)
-            Dim rowTransIDtoPost As DataRow = dtVouchers.NewRow
-            rowTransIDtoPost.Item("ID") = transID
-            dtVouchers.Rows.Add(rowTransIDtoPost)
+            If NewHeader Then
+                Dim VoucherNumber As Integer = acc.GetTransVoucherNumber(transID, Transaction)
+                Dim rowTransID As DataRow = dtHeaderLog.NewRow
+                rowTransID.Table.Columns("transId").AutoIncrement = False
+                rowTransID("transId") = transID
+                rowTransID("VoucherDate") = DateValue(Me.dtpToDate.Value.Date)
+                rowTransID("VoucherType") = Common.clsAccounting.VoucherTypes.AutoVoucher
+                rowTransID("VoucherNumber") = VoucherNumber
+                rowTransID("DueDate") = DateValue(Me.dtpToDate.Value.Date)
+                rowTransID("SysID") = 101
+                rowTransID("Description") = VoucherDescriptionsAr
+                rowTransID("DescriptionEn") = VoucherDescriptionsEn
+                rowTransID("VoucherReference") = ID
+                rowTransID("Status") = 2
+                rowTransID("ReferenceType") = Common.clsCommon.InteresrReferenceType.Final
+                rowTransID("chartOfAccounts") = cmbChartOfAccounts.SelectedValue
+                dtHeaderLog.Rows.Add(rowTransID)
+                Dim rowTransIDtoPost As DataRow = dtVouchers.NewRow
+                rowTransIDtoPost.Item("ID") = transID
+                dtVouchers.Rows.Add(rowTransIDtoPost)
+            End If
 
             Dim ExtraAmount As Double
             Dim CurrencySign As Int16
