@@ -158,6 +158,35 @@ Public Class PostingJobsTests
         Assert.Equal("1 12|2 6|4 1", String.Join("|", fx.Query("SELECT Status, COUNT(*) FROM cmnCustomersInterestDetails GROUP BY Status ORDER BY Status").Select().Select(Function(r) r(0) & " " & r(1)).ToArray()))
     End Sub
 
+    ' A kind waived whole (final amount 0) leaves no customer line, so its difference voucher reuses the
+    ' kind's header: 12/1001's credit interest of 3.5 on frmPostInterest, 12/1004's debit interest of 12
+    ' on frmPostCustomerInterest. The header is logged and posted once.
+    <Fact>
+    Public Sub PostInterest_ReusedHeaderIsLoggedOnce()
+        Edits.Add(New Double() {1, 0, 0})
+        Dim frm As frmPostInterest = Open(New frmPostInterest)
+        ScreenDriver.Find(Of CheckedListBox)(frm, "lstInterestTypes").SetItemChecked(0, True)
+        Click(ScreenDriver.Find(Of Button)(frm, "btnChangeInterest"))
+        Click(ScreenDriver.Find(Of Button)(frm, "btnVoucher"))
+        frm.Close()
+        Assert.Equal("Done|Do You Want To Post|Done", String.Join("|", drv.Messages.ToArray()))
+        Assert.Equal(0, fx.Query(HeadersLoggedTwice).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PostCustomerInterest_ReusedHeaderIsLoggedOnce()
+        Edits.Add(New Double() {0, 0, 0})
+        Dim frm As frmPostCustomerInterest = Open(New frmPostCustomerInterest)
+        Tick(frm, "12/1004")
+        Click(ScreenDriver.Find(Of Button)(frm, "btnChangeInterest"))
+        Click(ScreenDriver.Find(Of Button)(frm, "btnVoucher"))
+        frm.Close()
+        Assert.Equal("Done|Do You Want To Post|Done", String.Join("|", drv.Messages.ToArray()))
+        Assert.Equal(0, fx.Query(HeadersLoggedTwice).Rows.Count)
+    End Sub
+
+    Private Const HeadersLoggedTwice As String = "SELECT RecordId FROM cmnDataLog WHERE TableName = 'accTransactionHeader' GROUP BY RecordId HAVING COUNT(*) > 1"
+
     ' The type's debit balance rule: 12/1005, in credit at the period's end, accrued debit interest 1 and
     ' excess commission 0.5 on the 15th. Neither screen charges them; difference vouchers take them back.
     <Fact>
