@@ -116,14 +116,16 @@ Public Class EntryJobsTests
         Assert.Equal(0, fx.Query("SELECT ID FROM cmnCustomerInterestAccountTypes").Rows.Count)
     End Sub
 
-    ' Jobs 2 and 3: the type's details button opens its node defaults; a default outside its range is
-    ' refused, the right ones are saved and give each account under the node its interest record.
+    ' Jobs 2 and 3: the type's details button opens its node defaults; a default outside its range and
+    ' an empty days box are refused, the right ones are saved and give each account under the node its
+    ' interest record.
     <Fact>
     Public Sub InterestNodes_SaveTheDefaultsAndAddTheNodesAccounts()
         Dim type As Integer = NewType(False)
         Dim frm As frmInterestAccountTypes = Open(New frmInterestAccountTypes)
         Dim rangeError As String = Nothing
         Dim nodesAfterMistake As Integer = -1
+        Dim nodesAfterEmptyDays As Integer = -1
         drv.OnDialog = Sub(f)
                            Dim nodes As frmInterestNodes = f
                            drv.OnDialog = Nothing
@@ -138,6 +140,10 @@ Public Class EntryJobsTests
                            Click(ScreenDriver.Find(Of Button)(nodes, "btnSave"))
                            rangeError = nodes.erProv.GetError(nodes.txtDebitInterest)
                            nodesAfterMistake = fx.Query("SELECT ID FROM cmnCustomersInterestNodes").Rows.Count
+                           Enter(nodes.txtDbDays, "")
+                           Click(ScreenDriver.Find(Of Button)(nodes, "btnSave"))
+                           nodesAfterEmptyDays = fx.Query("SELECT ID FROM cmnCustomersInterestNodes").Rows.Count
+                           Enter(nodes.txtDbDays, "365")
                            Enter(nodes.txtMaxDbInt, "12")
                            Click(ScreenDriver.Find(Of Button)(nodes, "btnSave"))
                            Click(nodes.btnAddAccounts, "Yes")
@@ -148,6 +154,7 @@ Public Class EntryJobsTests
         frm.Close()
         Assert.Equal("Interest out of range", rangeError)
         Assert.Equal(0, nodesAfterMistake)
+        Assert.Equal(0, nodesAfterEmptyDays)
         Assert.Equal("Done", drv.LastMessage())
         Dim node As DataRow = fx.Query("SELECT * FROM cmnCustomersInterestNodes").Rows(0)
         Assert.Equal(type, node("InterestType"))
