@@ -79,8 +79,13 @@ Public Class ReportJobsTests
         ScreenDriver.Find(Of CheckBox)(frm, "chkCustomer").Checked = True
         drv.Run(Sub() ScreenDriver.Enter(ScreenDriver.Find(Of TextBox)(frm, "txtAccount"), "12/1002"))
         Dim printed As String = Print(drv, frm)
+        ' Unticked and ticked again, the emptied box stands for no customer, not the last one.
+        ScreenDriver.Find(Of CheckBox)(frm, "chkCustomer").Checked = False
+        ScreenDriver.Find(Of CheckBox)(frm, "chkCustomer").Checked = True
+        Dim reprinted As String = Print(drv, frm)
         frm.Close()
         Assert.Equal("", String.Join("|", drv.Messages.ToArray()))
+        Assert.DoesNotContain("12/1002", reprinted)
         Assert.Contains("[cmnCustomersInterest]" & Environment.NewLine & "5" & vbTab & "2" & vbTab & "365" & vbTab & "9" & vbTab & "360" & vbTab & "True" & vbTab & "5000" & vbTab & "1.5" & vbTab & "Sara Khaled Al-Najjar" & vbTab & "12/1002" & vbTab, printed)
         Assert.DoesNotContain("12/1001", printed)
     End Sub
