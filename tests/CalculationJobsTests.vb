@@ -264,6 +264,25 @@ Public Class CalculationJobsTests
         End Try
     End Sub
 
+    ' A frozen and a closed account at once: the cancelling message names both.
+    <Fact>
+    Public Sub AccrualVoucher_FrozenAndClosedAccountsAreBothNamed()
+        Dim Type As Integer = NewType("FrozenAndClosed")
+        NewCustomer(Type, NewAccount(-10000), 1, 9, 0)
+        Dim drv As New ScreenDriver
+        Dim frm As InterestLibrary.frmInterestCalculation = Open(drv, fx.CurrentUser, "FrozenAndClosed")
+        Click(drv, frm, "btnCalculate")
+        Try
+            fx.Query("INSERT INTO accSuspendedAccounts (Account, SuspensionType) VALUES (16, 2)")
+            fx.Query("INSERT INTO accSuspendedAccounts (Account, SuspensionType) VALUES (12, 1)")
+            Click(drv, frm, "btnVoucher")
+            Assert.Equal("Transactions on a Freezed acccounts found" & vbCrLf & "Transactions on a closed acccounts found" & vbCrLf & "Posting Cancelled", drv.LastMessage())
+        Finally
+            fx.Query("DELETE FROM accSuspendedAccounts WHERE Account IN (12, 16)")
+            drv.Run(Sub() frm.Close())
+        End Try
+    End Sub
+
     ' Margin interest by volume: customer 5 traded 50,000 from 16 November (the 8% range), so its margin
     ' account 13/1005 (account 10) is first set to 8%, then accrues at 8%: 15,000 for 14 days and 12,000
     ' for 16 at 8% / 365 = 88.110.
