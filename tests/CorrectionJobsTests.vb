@@ -53,7 +53,7 @@ Public Class CorrectionJobsTests
         Return frm
     End Function
 
-    ' Job 1: the accounts of type 1 with entries entered after November with a value date in it.
+    ' The accounts of type 1 with entries entered after November with a value date in it.
     <Fact>
     Public Sub BackDatedAccounts_ReachTheReport()
         Voucher(#12/11/2026#, #11/20/2026#, 1, 0, 0, 0, 8, 700, 2)
@@ -115,7 +115,7 @@ Public Class CorrectionJobsTests
         Return frm
     End Function
 
-    ' Job 2: November of 12/1002 by value date: (8 * 5000 + 15 * 8000 + 6 * 7000) * 9% / 360 = 50.5, less
+    ' November of 12/1002 by value date: (8 * 5000 + 15 * 8000 + 6 * 7000) * 9% / 360 = 50.5, less
     ' the 34.75 posted, is saved pending with its audit row; calculating again asks first: No keeps it,
     ' Yes cancels it (Status 4) and saves it again.
     <Fact>
@@ -139,7 +139,7 @@ Public Class CorrectionJobsTests
         Assert.Equal("5 20261215 20261101-20261130 0 15.75 False 0 4|5 20261215 20261101-20261130 0 15.75 False 0 0", Corrections())
     End Sub
 
-    ' Job 3: the pending 15.75 is listed, lowered to 15 and posted: the customer is debited and the interest
+    ' The pending 15.75 is listed, lowered to 15 and posted: the customer is debited and the interest
     ' income (41/0001 = 16) credited on an automatic correction entry (type 5, SysID 102, ReferenceType 110)
     ' of 15 December with value date 30 November, previewed first; the correction is posted (Status 2).
     <Fact>

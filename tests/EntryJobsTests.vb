@@ -59,7 +59,7 @@ Public Class EntryJobsTests
         Return type
     End Function
 
-    ' Job 1: a type with all its accounts (one chosen with Ctrl+F) and the trade-date flag; the moves.
+    ' A type with all its accounts (one chosen with Ctrl+F) and the trade-date flag; the moves.
     <Fact>
     Public Sub InterestAccountType_SavesTheTypeWithItsAccounts()
         Dim frm As frmInterestAccountTypes = Open(New frmInterestAccountTypes)
@@ -96,7 +96,7 @@ Public Class EntryJobsTests
         Assert.False(CBool(r("CheckDrBalance")))
     End Sub
 
-    ' Job 1's checked mistakes: each gives its message and writes nothing.
+    ' The interest account type's checked mistakes: each gives its message and writes nothing.
     <Fact>
     Public Sub InterestAccountType_RefusesMissingNodeAndMixedCurrencyAccounts()
         fx.Query("INSERT INTO accAccounts (Chart, AccountNo, AccountNumber, Parent, IsNode, AccountLevel, NameAr, NameEn, Currency) VALUES (1, '21/0009', 9, @p0, 0, 2, N'فوائد بالدولار', 'Accrued USD', 2)", Id("21/0000"))
@@ -116,7 +116,7 @@ Public Class EntryJobsTests
         Assert.Equal(0, fx.Query("SELECT ID FROM cmnCustomerInterestAccountTypes").Rows.Count)
     End Sub
 
-    ' Jobs 2 and 3: the type's details button opens its node defaults; a default outside its range and
+    ' The type's details button opens its node defaults; a default outside its range and
     ' an empty days box are refused, the right ones are saved and give each account under the node its
     ' interest record.
     <Fact>
@@ -173,7 +173,7 @@ Public Class EntryJobsTests
         Next
     End Sub
 
-    ' Job 4, with the notes-voucher setting on: a new customer's profile (type, rates and days, facility),
+    ' With the notes-voucher setting on: a new customer's profile (type, rates and days, facility),
     ' a profile found by its account and its rate changed, then given a sub-account. The notes vouchers
     ' tell each profile's own changes.
     <Fact>
@@ -218,7 +218,8 @@ Public Class EntryJobsTests
         Assert.Equal("100 12/1004 Change Interest Rate From 0% To 10%|100 12/1004 Change Line From 0 To 5000|100 12/1003 Change Interest Rate From 9% To 11%", String.Join("|", notes.ToArray()))
     End Sub
 
-    ' Job 4's checked mistakes: credit days 0 and a debit rate outside the node's range write nothing.
+    ' The customer profile's checked mistakes: credit days 0 and a debit rate outside the node's range
+    ' write nothing.
     <Fact>
     Public Sub CustomersInterest_RefusesBadDaysAndRatesOutsideTheNodesRange()
         NewType(True, "12/1003")
@@ -236,7 +237,7 @@ Public Class EntryJobsTests
         Assert.Equal(9.0, r("DebitInterest"))
     End Sub
 
-    ' Job 5: the profile's facilities button opens the customer's facility periods. A period must end
+    ' The profile's facilities button opens the customer's facility periods. A period must end
     ' after it begins, and a new one needs the old ones closed and must begin after them.
     <Fact>
     Public Sub Facilities_KeepTheCustomersFacilityPeriods()
@@ -274,7 +275,7 @@ Public Class EntryJobsTests
         Assert.Equal("60000 7/1/2027 12/31/2027 False", String.Format("{0} {1:M/d/yyyy} {2:M/d/yyyy} {3}", dt.Rows(1)("CreditLimit"), dt.Rows(1)("FacilitiesBeginingDate"), dt.Rows(1)("FacilitiesEndDate"), dt.Rows(1)("Closed")))
     End Sub
 
-    ' Job 6: the debit rate of every customer of the type, the margin customer's margin rate included.
+    ' The debit rate of every customer of the type, the margin customer's margin rate included.
     <Fact>
     Public Sub ChangeAllRates_ChangesEveryCustomersRateOfTheType()
         Dim type As Integer = NewType(True, "12/1001", "12/1002", "13/1005")

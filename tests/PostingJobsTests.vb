@@ -108,7 +108,7 @@ Public Class PostingJobsTests
         Return String.Join(" ", b.ToArray())
     End Function
 
-    ' Jobs 1 and 3: the final debit interest of 12/1004 is set to 10 (of 12) and the credit interest of
+    ' The final debit interest of 12/1004 is set to 10 (of 12) and the credit interest of
     ' 12/1001 to 3 (of 3.5); 12/1002 is reserved on its debit side and has 12/1005 as its sub-account;
     ' 12/1003's record left the type before the 15th, so it has debit interest 4 only on the 14th.
     <Fact>
@@ -139,7 +139,7 @@ Public Class PostingJobsTests
         Assert.Equal(0, fx.Query("SELECT ID FROM cmnCustomersInterestDetails WHERE Status <> 2").Rows.Count)
     End Sub
 
-    ' Jobs 2 and 3: 12/1002 and 12/1004 are ticked and 12/1002's final debit interest set to 5 (of 6); a
+    ' 12/1002 and 12/1004 are ticked and 12/1002's final debit interest set to 5 (of 6); a
     ' recalculation had voided 7 of 12/1002's debit interest.
     <Fact>
     Public Sub PostCustomerInterest_PostsTheTickedCustomersOnly()
