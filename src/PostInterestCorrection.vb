@@ -579,7 +579,7 @@ Public Class PostInterestCorrection
                     ' PostAccountingTrans collects blocked accounts into dtSuspended. A False
                     ' return from any voucher rolls back the whole batch, including vouchers that
                     ' were already posted.
-                    If Not acc.PostAccountingTrans(row("ID"), 2, dtSuspended, Sqltrn, , , False) Then
+                    If Not acc.PostAccountingTrans(row("ID"), clsAccounting.VoucherModes.Posting, dtSuspended, Sqltrn, , , False) Then
                         MessageBox.Show("Error In Posting")
                         Sqltrn.Rollback()
                         cnPririnor.Close()

@@ -1486,7 +1486,7 @@ Partial Public Class frmInterestCalculation
                             Exit Sub
                         End If
                         If Not CommonUser.PassProcedure(Common.clsSecurity.SystemProcedures.PostingOnReservedAccounts, _
-                                   Common.clsSecurity.PermissionTypes.FullAccess, "", 101, TrTrans) Then
+                                   Common.clsSecurity.PermissionTypes.FullAccess, "", Common.clsCommon.VoucherHeaderField.Interest, TrTrans) Then
                             TrTrans.Rollback()
                             Me.cnPririnor.Close()
                             Exit Sub

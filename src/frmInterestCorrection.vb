@@ -290,7 +290,7 @@ Public Class frmInterestCorrection
             daPeriods.SelectCommand.Parameters("@Account").Value = lblAccountID.Text
             daPeriods.SelectCommand.Parameters("@FromDate").Value = dtDate.Value
             daPeriods.SelectCommand.Parameters("@ToDate").Value = dtToDate.Value
-            daPeriods.SelectCommand.Parameters("@SysID").Value = 101
+            daPeriods.SelectCommand.Parameters("@SysID").Value = CInt(VoucherHeaderField.Interest)
 
             dsLookup.cmnInterestPeriods.Clear()
             ' One adapter runs two procedures. The first returns the transactions into dtLookup,
@@ -491,7 +491,7 @@ Public Class frmInterestCorrection
             da.SelectCommand.Parameters.Add("@Account", lblAccountID.Text)
             da.SelectCommand.Parameters.Add("@FromDate", CDate(dsLookup.cmnInterestPeriods.Rows(Period)("FromDate")).Date)
             da.SelectCommand.Parameters.Add("@ToDate", CDate(dsLookup.cmnInterestPeriods.Rows(Period)("ToDate")).Date)
-            da.SelectCommand.Parameters.Add("@SysID", 101)
+            da.SelectCommand.Parameters.Add("@SysID", CInt(VoucherHeaderField.Interest))
             da.Fill(dtInterest)
 
             cmdCheckExsiste.CommandType = CommandType.Text

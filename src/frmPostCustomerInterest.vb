@@ -407,7 +407,7 @@ Public Class frmPostCustomerInterest
 
                                         Cr = CInt(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("ProfitAccount"))
                                         Extra = CInt(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("TempAccount"))
-                                        ReferenceType = 107
+                                        ReferenceType = InteresrReferenceType.DebitInterestDeferralReversing
                                     Case 1
                                         Description = "الفائدة الدائنة لمجموعة عملاء من تاريخ " & dtResult.Rows(0)("BegintDate") & " الى تاريخ " & dtResult.Rows(0)("LastDate") & " - " & _
                                         Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("NameAr")
@@ -431,7 +431,7 @@ Public Class frmPostCustomerInterest
 
                                         Cr = CInt(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("ExpensesAccount"))
                                         Extra = CInt(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("TempEAccount"))
-                                        ReferenceType = 108
+                                        ReferenceType = InteresrReferenceType.CreditInterestDeferralReversing
                                     Case 2
                                         Description = "عمولات التجاوز لمجموعة عملاء المحتسبة من تاريخ " & dtResult.Rows(0)("BegintDate") & " الى تاريخ " & dtResult.Rows(0)("LastDate") & " - " & _
                                         Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("NameAr")
@@ -454,14 +454,14 @@ Public Class frmPostCustomerInterest
                                         End If
                                         Cr = CInt(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("ExcessAccount"))
                                         Extra = CInt(Me.dsLookup.Tables("cmnCustomerInterestAccountTypes_Customers").Select("ID=" & Me.cmbAccType.SelectedValue)(0)("TempExcessAccount"))
-                                        ReferenceType = 109
+                                        ReferenceType = InteresrReferenceType.ExcessFeeDeferralReversing
                                 End Select
 
-                                StartID = acc.GetVoucherNumber(4, clsCommon.SystemSettings.DefaultChartOfAccount, clsCommon.SystemSettings.CurrentDate.Year, clsCommon.SystemSettings.CurrentDate, Transaction)
+                                StartID = acc.GetVoucherNumber(VoucherTypes.InterestVoucher, clsCommon.SystemSettings.DefaultChartOfAccount, clsCommon.SystemSettings.CurrentDate.Year, clsCommon.SystemSettings.CurrentDate, Transaction)
                                 ' All detail lines of this type, and the balancing line, attach to
                                 ' HeaderID. Voucher type 4 and system 101 are used for every
                                 ' header on this screen.
-                                HeaderID = acc.AddTransactionHeader(clsCommon.SystemSettings.CurrentDate, 4, StartID, clsCommon.SystemSettings.CurrentDate, 101, Description, DescriptionEn, 1, _
+                                HeaderID = acc.AddTransactionHeader(clsCommon.SystemSettings.CurrentDate, VoucherTypes.InterestVoucher, StartID, clsCommon.SystemSettings.CurrentDate, VoucherHeaderField.Interest, Description, DescriptionEn, 1, _
                                     clsCommon.SystemSettings.DefaultChartOfAccount, CInt(dtResult.Rows(0)("TransID")), ReferenceType, Transaction)
                                 ' The log row stores the number read back from the database, while
                                 ' the preview rows use StartID.
@@ -475,10 +475,10 @@ Public Class frmPostCustomerInterest
                                 HeaderRow.Table.Columns.Item("transId").AutoIncrement = False
                                 HeaderRow("transId") = HeaderID
                                 HeaderRow("VoucherDate") = clsCommon.SystemSettings.CurrentDate
-                                HeaderRow("VoucherType") = 4
+                                HeaderRow("VoucherType") = VoucherTypes.InterestVoucher
                                 HeaderRow("VoucherNumber") = VNumber
                                 HeaderRow("DueDate") = clsCommon.SystemSettings.CurrentDate
-                                HeaderRow("SysID") = 101
+                                HeaderRow("SysID") = VoucherHeaderField.Interest
                                 HeaderRow("Description") = Description
                                 HeaderRow("DescriptionEn") = DescriptionEn
                                 HeaderRow("VoucherReference") = dtResult.Rows(0)("TransID")
@@ -904,7 +904,7 @@ Public Class frmPostCustomerInterest
                         Exit Sub
                     End If
 
-                    If CommonUser.PassProcedure(clsSecurity.Procedures.AbilityToPostSuspendedAccounts, clsSecurity.PrivilageType.Post_Transaction, "", 101, Transaction) = False Then
+                    If CommonUser.PassProcedure(clsSecurity.Procedures.AbilityToPostSuspendedAccounts, clsSecurity.PrivilageType.Post_Transaction, "", VoucherHeaderField.Interest, Transaction) = False Then
                         Transaction.Rollback()
                         cnPririnor.Close()
                         Exit Sub
@@ -1156,8 +1156,8 @@ Public Class frmPostCustomerInterest
             ' header that is reused, and VNumber then stays as the caller passed it.
             If transID = -1 Then
                 NewHeader = True
-                VNumber = acc.GetVoucherNumber(4, clsCommon.SystemSettings.DefaultChartOfAccount, clsCommon.SystemSettings.CurrentDate.Year, clsCommon.SystemSettings.CurrentDate, Transaction)
-                transID = acc.AddTransactionHeader(clsCommon.SystemSettings.CurrentDate, 4, VNumber, clsCommon.SystemSettings.CurrentDate, 101, HeaderDescription, HeaderDescriptionEn, 1, clsCommon.SystemSettings.DefaultChartOfAccount, ID, 103, Transaction)
+                VNumber = acc.GetVoucherNumber(VoucherTypes.InterestVoucher, clsCommon.SystemSettings.DefaultChartOfAccount, clsCommon.SystemSettings.CurrentDate.Year, clsCommon.SystemSettings.CurrentDate, Transaction)
+                transID = acc.AddTransactionHeader(clsCommon.SystemSettings.CurrentDate, VoucherTypes.InterestVoucher, VNumber, clsCommon.SystemSettings.CurrentDate, VoucherHeaderField.Interest, HeaderDescription, HeaderDescriptionEn, 1, clsCommon.SystemSettings.DefaultChartOfAccount, ID, InteresrReferenceType.Final, Transaction)
             Else
                 cmd.CommandText = "Update AccTransactionHeader set  ReferenceType=@ReferenceType Where transId=@transId"
                 cmd.Parameters.Add("@ReferenceType", CInt(ReferenceType))
@@ -1172,15 +1172,15 @@ Public Class frmPostCustomerInterest
                 HeaderRow.Table.Columns.Item("transId").AutoIncrement = False
                 HeaderRow("transId") = transID
                 HeaderRow("VoucherDate") = clsCommon.SystemSettings.CurrentDate
-                HeaderRow("VoucherType") = 4
+                HeaderRow("VoucherType") = VoucherTypes.InterestVoucher
                 HeaderRow("VoucherNumber") = voucherNo
                 HeaderRow("DueDate") = clsCommon.SystemSettings.CurrentDate
-                HeaderRow("SysID") = 101
+                HeaderRow("SysID") = VoucherHeaderField.Interest
                 HeaderRow("Description") = HeaderDescription
                 HeaderRow("DescriptionEn") = HeaderDescriptionEn
                 HeaderRow("VoucherReference") = ID
                 HeaderRow("Status") = 2
-                HeaderRow("ReferenceType") = 103
+                HeaderRow("ReferenceType") = InteresrReferenceType.Final
                 HeaderRow("chartOfAccounts") = cmbChartOfAccounts.SelectedValue
                 dtHeaderLog.Rows.Add(HeaderRow)
 

@@ -334,7 +334,7 @@ Public Class frmPostInterest
                                 End If
 
 
-                                ReferenceType = 104
+                                ReferenceType = Common.clsCommon.InteresrReferenceType.DebitInterestDeferral
 
                             Case InterestTransactionType.CreditInterest
                                 Description = "الفائدة الدائنة المحتسبة من تاريخ " _
@@ -364,7 +364,7 @@ Public Class frmPostInterest
 
                                 End If
 
-                                ReferenceType = 105
+                                ReferenceType = Common.clsCommon.InteresrReferenceType.CreditInterestDeferral
                             Case InterestTransactionType.ExcessCom
 
                                 Description = "عمولات التجاوز المحتسبة المحتسبة من تاريخ " _
@@ -391,7 +391,7 @@ Public Class frmPostInterest
 
                                 End If
 
-                                ReferenceType = 106
+                                ReferenceType = Common.clsCommon.InteresrReferenceType.ExcessFeeDeferral
 
                         End Select
 
@@ -421,11 +421,11 @@ Public Class frmPostInterest
 
                         '--------------------------
 
-                        Dim VNumber As Integer = acc.GetVoucherNumber(4, Common.clsCommon.SystemSettings.DefaultChartOfAccount, Me.dtpToDate.Value.Date.Year, Me.dtpToDate.Value.Date, ts)
+                        Dim VNumber As Integer = acc.GetVoucherNumber(Common.clsAccounting.VoucherTypes.AutoVoucher, Common.clsCommon.SystemSettings.DefaultChartOfAccount, Me.dtpToDate.Value.Date.Year, Me.dtpToDate.Value.Date, ts)
                         If GetTempTransactionNUmber Then
                             ' TransactionsExist receives the new header ID. All detail lines, log
                             ' rows and the posting queue refer to it.
-                            TransactionsExist = acc.AddTransactionHeader(Me.dtpToDate.Value.Date, 4, VNumber, Me.dtpToDate.Value.Date, 101, Description, DescriptionEn, 1, Common.clsCommon.SystemSettings.DefaultChartOfAccount, row.Item("ID"), ReferenceType, ts)
+                            TransactionsExist = acc.AddTransactionHeader(Me.dtpToDate.Value.Date, Common.clsAccounting.VoucherTypes.AutoVoucher, VNumber, Me.dtpToDate.Value.Date, Common.clsCommon.VoucherHeaderField.Interest, Description, DescriptionEn, 1, Common.clsCommon.SystemSettings.DefaultChartOfAccount, row.Item("ID"), ReferenceType, ts)
                         End If
                         ' The log row takes the voucher number stored on the header, while the
                         ' preview rows show VNumber.
@@ -439,7 +439,7 @@ Public Class frmPostInterest
                         rowTransID("VoucherType") = Common.clsAccounting.VoucherTypes.AutoVoucher
                         rowTransID("VoucherNumber") = VoucherNumber
                         rowTransID("DueDate") = DateValue(Me.dtpToDate.Value.Date)
-                        rowTransID("SysID") = 101
+                        rowTransID("SysID") = Common.clsCommon.VoucherHeaderField.Interest
                         rowTransID("Description") = Description
                         rowTransID("DescriptionEn") = DescriptionEn
                         rowTransID("VoucherReference") = row.Item("ID")
@@ -749,7 +749,7 @@ Public Class frmPostInterest
             Dim dtFund As New DataTable
             dtFund = acc.GetSuspendedAccountsSchema
             For Each row In dtTransID.Rows
-                If Not acc.PostAccountingTrans(row.Item("ID"), 2, dtFund, ts) Then
+                If Not acc.PostAccountingTrans(row.Item("ID"), Common.clsAccounting.VoucherModes.Posting, dtFund, ts) Then
                     MessageBox.Show("Error In Posting")
                     ts.Rollback()
                     cnPririnor.Close()
@@ -840,7 +840,7 @@ Public Class frmPostInterest
                         cnPririnor.Close()
                         Exit Sub
                     End If
-                    If Not CommonUser.PassProcedure(1, 1, "", 101, ts) Then
+                    If Not CommonUser.PassProcedure(Common.clsSecurity.Procedures.AbilityToPostSuspendedAccounts, Common.clsSecurity.PrivilageType.Post_Transaction, "", Common.clsCommon.VoucherHeaderField.Interest, ts) Then
                         ts.Rollback()
                         cnPririnor.Close()
                         Exit Sub
@@ -1161,9 +1161,9 @@ Public Class frmPostInterest
                 End If
                 GetTempTransactionNUmber = True
                 rResult.Close()
-                VNumber = acc.GetVoucherNumber(4, Common.clsCommon.SystemSettings.DefaultChartOfAccount, Me.dtpToDate.Value.Date.Year, Me.dtpToDate.Value.Date, Transaction)
+                VNumber = acc.GetVoucherNumber(Common.clsAccounting.VoucherTypes.AutoVoucher, Common.clsCommon.SystemSettings.DefaultChartOfAccount, Me.dtpToDate.Value.Date.Year, Me.dtpToDate.Value.Date, Transaction)
                 If GetTempTransactionNUmber Then
-                    transID = acc.AddTransactionHeader(Me.dtpToDate.Value.Date, 4, VNumber, Me.dtpToDate.Value.Date, 101, VoucherDescriptionsAr, VoucherDescriptionsEn, 1, Common.clsCommon.SystemSettings.DefaultChartOfAccount, ID, Common.clsCommon.InteresrReferenceType.Final, Transaction)
+                    transID = acc.AddTransactionHeader(Me.dtpToDate.Value.Date, Common.clsAccounting.VoucherTypes.AutoVoucher, VNumber, Me.dtpToDate.Value.Date, Common.clsCommon.VoucherHeaderField.Interest, VoucherDescriptionsAr, VoucherDescriptionsEn, 1, Common.clsCommon.SystemSettings.DefaultChartOfAccount, ID, Common.clsCommon.InteresrReferenceType.Final, Transaction)
                 End If
             Else
                 ' Otherwise the caller's header becomes the Final voucher, and the lines below are
@@ -1183,7 +1183,7 @@ Public Class frmPostInterest
                 rowTransID("VoucherType") = Common.clsAccounting.VoucherTypes.AutoVoucher
                 rowTransID("VoucherNumber") = VoucherNumber
                 rowTransID("DueDate") = DateValue(Me.dtpToDate.Value.Date)
-                rowTransID("SysID") = 101
+                rowTransID("SysID") = Common.clsCommon.VoucherHeaderField.Interest
                 rowTransID("Description") = VoucherDescriptionsAr
                 rowTransID("DescriptionEn") = VoucherDescriptionsEn
                 rowTransID("VoucherReference") = ID

@@ -335,7 +335,7 @@ Partial Public Class frmRebatesCalculation
                 For Each dr2Selected In ErrorVoucherTable.Rows
                     ' Posting with status 2 also fills TempTAble with any lines that hit
                     ' suspended, frozen or closed accounts. The checks below read that table.
-                    If cls_Accounting.PostAccountingTrans(dr2Selected("ID"), 2, TempTAble, tr, True, Nothing, False) = False Then
+                    If cls_Accounting.PostAccountingTrans(dr2Selected("ID"), Common.clsAccounting.VoucherModes.Posting, TempTAble, tr, True, Nothing, False) = False Then
                         MessageBox.Show("Error In Posting")
                         tr.Rollback()
                         cnPririnor.Close()
