@@ -573,8 +573,7 @@ Public Class PostInterestCorrection
                     cnPririnor.Close()
                     Exit Sub
                 End If
-                Dim dtSuspended As New DataTable
-                dtSuspended = acc.GetSuspendedAccountsSchema
+                Dim dtSuspended As DataTable = acc.GetSuspendedAccountsSchema
                 For Each row In dt_VoucherHeadPost.Rows
                     ' PostAccountingTrans collects blocked accounts into dtSuspended. A False
                     ' return from any voucher rolls back the whole batch, including vouchers that

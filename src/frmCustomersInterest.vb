@@ -660,7 +660,7 @@ Partial Class frmCustomersInterest
         Me.lblAccountID.Text = 0
         Me.lblSymbol.Text = ""
         Me.lblAccSymbol.Text = ""
-        frm.CustomerNumber = CInt(0)
+        frm.CustomerNumber = 0
         frm.CustomerName = ""
         Me.lblFacilities.Text = "False"
         Me.lblClosed.Text = "False"

@@ -1405,7 +1405,6 @@ Partial Public Class frmInterestCalculation
                 Exit Sub
             End If
 
-            Suspended = New DataTable
             Suspended = clsVoucher.GetSuspendedAccountsSchema
             For Each interestTransRow In dtID.Rows
                 ' Blocked accounts are collected into Suspended instead of failing the call. A

@@ -112,7 +112,6 @@ Public Class frmInterestReport
             Dim wfrm As New Common.frmBrowser
             Dim colwidth() As Integer = {300, 125}
             combostring = ""
-            dstAcc = New DataSet
             dstAcc = clsacc.GetDataset
 
             ' The browser lists only the rows of the table for the deepest level, copied into a

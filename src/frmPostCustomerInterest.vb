@@ -566,7 +566,6 @@ Public Class frmPostCustomerInterest
                                     End Select
                                 End If
                                 If Sign <> 0 Then
-                                    SuspendedAccounts_dt = New DataTable
                                     ' The suspension check uses the rounded absolute amount. Sign
                                     ' 1 maps to SuspensionSign.Debit and -1 to
                                     ' SuspensionSign.Dept.
@@ -800,11 +799,9 @@ Public Class frmPostCustomerInterest
                 Exit Sub
             End If
 
-            Dim PostedVouchers As DataTable
-            PostedVouchers = New DataTable
             ' PostAccountingTrans adds a row to this table for every posted line that hits a
             ' closed, frozen or suspended account.
-            PostedVouchers = acc.GetSuspendedAccountsSchema
+            Dim PostedVouchers As DataTable = acc.GetSuspendedAccountsSchema
 
             Dim PostedRowID As DataRow
             Dim itt As frmPrintToDefine

@@ -746,8 +746,7 @@ Public Class frmPostInterest
 
             ' Collects every suspended, frozen or closed account hit while posting all vouchers.
             ' Below, it decides whether the run may be committed.
-            Dim dtFund As New DataTable
-            dtFund = acc.GetSuspendedAccountsSchema
+            Dim dtFund As DataTable = acc.GetSuspendedAccountsSchema
             For Each row In dtTransID.Rows
                 If Not acc.PostAccountingTrans(row.Item("ID"), Common.clsAccounting.VoucherModes.Posting, dtFund, ts) Then
                     MessageBox.Show("Error In Posting")

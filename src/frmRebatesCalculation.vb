@@ -330,8 +330,7 @@ Partial Public Class frmRebatesCalculation
                     ' while the transaction is open.
                     Application.DoEvents()
                 Next
-                Dim TempTAble As New DataTable
-                TempTAble = cls_Accounting.GetSuspendedAccountsSchema
+                Dim TempTAble As DataTable = cls_Accounting.GetSuspendedAccountsSchema
                 For Each dr2Selected In ErrorVoucherTable.Rows
                     ' Posting with status 2 also fills TempTAble with any lines that hit
                     ' suspended, frozen or closed accounts. The checks below read that table.
