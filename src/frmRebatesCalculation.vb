@@ -78,18 +78,18 @@ Partial Public Class frmRebatesCalculation
             Dim RebateTable As New DataTable
             Dim HedgeTable As New DataTable
 
-            Dim dr, da, rDr, dr1, dr2Selected, tdrSelected() As DataRow
+            Dim dr, LogRow, rDr, dr1, dr2Selected, tdrSelected() As DataRow
             Dim un As Double
             Dim AllDt, VoucherTable, VoucherDetailTable As DataTable
             Dim VoucherHeaderID, MarginInterestIncomeAccount As Integer
-            Dim x As DateTime
+            Dim LastCalculationDate As DateTime
             ' The up-to date must be strictly after the last calculation date. A date equal to
             ' FDate is rejected as well.
             If Me.dtUpToDate.Value.Date <= Me.FDate Then
                 MessageBox.Show("تاريخ الاحتساب خاطئ")
                 Exit Sub
             Else
-                RebateTable = Me.clsM.GetInterestRebates(Me.dtUpToDate.Value.Date, True, x, Nothing)
+                RebateTable = Me.clsM.GetInterestRebates(Me.dtUpToDate.Value.Date, True, LastCalculationDate, Nothing)
             End If
 
 
@@ -167,25 +167,25 @@ Partial Public Class frmRebatesCalculation
             VoucherHeaderID = Me.cls_Accounting.AddTransactionHeader(clsCommon.SystemSettings.CurrentDate, Common.clsAccounting.VoucherTypes.AutoMarginInterstFees, _
              Me.cls_Accounting.GetVoucherNumber(Common.clsAccounting.VoucherTypes.AutoMarginInterstFees, clsCommon.SystemSettings.DefaultChartOfAccount, clsCommon.SystemSettings.CurrentDate.Year, clsCommon.SystemSettings.CurrentDate, tr, 0), clsCommon.SystemSettings.CurrentDate, _
               100, Descriptionar, Descriptionen, 1, clsCommon.SystemSettings.DefaultChartOfAccount, selectedRowsToPostID, Common.clsAccounting.AccountingTransactionTypes.MarginInterstFees, tr)
-            Dim x0 As Integer
-            x0 = cls_Accounting.GetTransVoucherNumber(VoucherHeaderID, tr)
-            da = VoucherTable.NewRow
+            Dim VoucherNumber As Integer
+            VoucherNumber = cls_Accounting.GetTransVoucherNumber(VoucherHeaderID, tr)
+            LogRow = VoucherTable.NewRow
             ' AutoIncrement is switched off so the ID returned by the database can be stored in
             ' this schema copy. The same applies to the detail table below.
-            da.Table.Columns("transId").AutoIncrement = False
-            da("transId") = VoucherHeaderID
-            da("VoucherDate") = clsCommon.SystemSettings.CurrentDate
-            da("VoucherType") = Common.clsAccounting.VoucherTypes.AutoMarginInterstFees
-            da("VoucherNumber") = x0
-            da("DueDate") = clsCommon.SystemSettings.CurrentDate
-            da("SysID") = 100
-            da("Description") = Descriptionar
-            da("DescriptionEn") = Descriptionen
-            da("VoucherReference") = selectedRowsToPostID
-            da("Status") = 2
-            da("ReferenceType") = Common.clsAccounting.AccountingTransactionTypes.MarginInterstFees
-            da("chartOfAccounts") = clsCommon.SystemSettings.DefaultChartOfAccount
-            VoucherTable.Rows.Add(da)
+            LogRow.Table.Columns("transId").AutoIncrement = False
+            LogRow("transId") = VoucherHeaderID
+            LogRow("VoucherDate") = clsCommon.SystemSettings.CurrentDate
+            LogRow("VoucherType") = Common.clsAccounting.VoucherTypes.AutoMarginInterstFees
+            LogRow("VoucherNumber") = VoucherNumber
+            LogRow("DueDate") = clsCommon.SystemSettings.CurrentDate
+            LogRow("SysID") = 100
+            LogRow("Description") = Descriptionar
+            LogRow("DescriptionEn") = Descriptionen
+            LogRow("VoucherReference") = selectedRowsToPostID
+            LogRow("Status") = 2
+            LogRow("ReferenceType") = Common.clsAccounting.AccountingTransactionTypes.MarginInterstFees
+            LogRow("chartOfAccounts") = clsCommon.SystemSettings.DefaultChartOfAccount
+            VoucherTable.Rows.Add(LogRow)
 
             ' ErrorVoucherTable lists the header IDs to post. This run adds exactly one.
             dr2Selected = ErrorVoucherTable.NewRow
@@ -228,7 +228,7 @@ Partial Public Class frmRebatesCalculation
                     dr1("DescriptionEn") = Descriptionen
                     dr1("CurrencyConversionRate") = 1
                     dr1("VoucherDate") = clsCommon.SystemSettings.CurrentDate
-                    dr1("VoucherNumber") = x0
+                    dr1("VoucherNumber") = VoucherNumber
                     dr1("DueDate") = clsCommon.SystemSettings.CurrentDate
                     dr1("Status") = 0
                     ' un sums the rounded credit amounts, so the single debit below balances them.
@@ -256,7 +256,7 @@ Partial Public Class frmRebatesCalculation
                 dr1("DescriptionEn") = Descriptionen
                 dr1("CurrencyConversionRate") = 1
                 dr1("VoucherDate") = clsCommon.SystemSettings.CurrentDate
-                dr1("VoucherNumber") = x0
+                dr1("VoucherNumber") = VoucherNumber
                 dr1("DueDate") = clsCommon.SystemSettings.CurrentDate
                 dr1("Status") = 0
                 un += dr1("Amount")
@@ -269,10 +269,10 @@ Partial Public Class frmRebatesCalculation
                 ' The saved AccountType comes from MarginAccount_Type in settings, not from the
                 ' combPortfolioType selection.
                 HCM.Parameters("@AccountType").Value = clsCommon.SystemSettings.MarginAccount_Type
-                ' FromDate is the day after x, which was passed to GetInterestRebates. For
-                ' example, an x of 31 March gives a FromDate of 1 April. The period therefore
-                ' starts just after the previous one and ends on dtUpToDate.
-                HCM.Parameters("@FromDate").Value = x.AddDays(1)
+                ' FromDate is the day after LastCalculationDate, which GetInterestRebates returned. For
+                ' example, a LastCalculationDate of 31 March gives a FromDate of 1 April. The period
+                ' therefore starts just after the previous one and ends on dtUpToDate.
+                HCM.Parameters("@FromDate").Value = LastCalculationDate.AddDays(1)
                 HCM.Parameters("@ToDate").Value = Me.dtUpToDate.Value.Date
                 HCM.Parameters("@DealVolume").Value = rDr("DealVolume")
                 HCM.Parameters("@NotDealVolume").Value = rDr("NotDealVolume")
@@ -308,24 +308,24 @@ Partial Public Class frmRebatesCalculation
                 ' Detail lines are written only after the user agrees. VoucherDetailTable mirrors
                 ' them with their new IDs for the entry log.
                 For Each dr In AllDt.Rows
-                    Dim x2 As Integer
-                    x2 = cls_Accounting.AddTransactionDetail(VoucherHeaderID, CDbl(dr("Amount")), CType(dr("Sign"), Int16), dr("DESCRIPTIONAR"), _
+                    Dim DetailID As Integer
+                    DetailID = cls_Accounting.AddTransactionDetail(VoucherHeaderID, CDbl(dr("Amount")), CType(dr("Sign"), Int16), dr("DESCRIPTIONAR"), _
                     dr("DESCRIPTIONEn"), CInt(dr("Account")), dr("CurrencyConversionRate") _
                      , tr)
 
 
-                    da = VoucherDetailTable.NewRow
-                    da.Table.Columns("id").AutoIncrement = False
-                    da("ID") = x2
-                    da("transId") = VoucherHeaderID
-                    da("Amount") = dr("Amount")
-                    da("Sign") = dr("Sign")
-                    da("DESCRIPTION") = dr("DESCRIPTIONAR")
-                    da("DESCRIPTIONEn") = dr("DESCRIPTIONEn")
-                    da("Account") = dr("Account")
-                    da("CurrencyConversionRate") = dr("CurrencyConversionRate")
+                    LogRow = VoucherDetailTable.NewRow
+                    LogRow.Table.Columns("id").AutoIncrement = False
+                    LogRow("ID") = DetailID
+                    LogRow("transId") = VoucherHeaderID
+                    LogRow("Amount") = dr("Amount")
+                    LogRow("Sign") = dr("Sign")
+                    LogRow("DESCRIPTION") = dr("DESCRIPTIONAR")
+                    LogRow("DESCRIPTIONEn") = dr("DESCRIPTIONEn")
+                    LogRow("Account") = dr("Account")
+                    LogRow("CurrencyConversionRate") = dr("CurrencyConversionRate")
 
-                    VoucherDetailTable.Rows.Add(da)
+                    VoucherDetailTable.Rows.Add(LogRow)
                     ' Lets the form repaint during long loops. Other UI events can also run here
                     ' while the transaction is open.
                     Application.DoEvents()
