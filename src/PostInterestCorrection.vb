@@ -547,7 +547,7 @@ Public Class PostInterestCorrection
                 End If
             Next
             ' With no voucher lines, the preview, posting and logging steps are skipped, but the
-            ' status update below still runs.
+            ' status update below still runs for the rows with nothing to post.
             If dt_Voucher.Rows.Count <> 0 Then
 
                 Dim frm As New frmPrintToDefine
@@ -698,16 +698,19 @@ Public Class PostInterestCorrection
                     MessageBox.Show("No Trasactions To Post")
                 End If
             End If
-            ' The command is reused, so its earlier @Account parameter must be cleared before it
-            ' is added again.
-            SqlCmd.Parameters.Clear()
             SqlCmd.Transaction = Sqltrn
-            ' Every status-0 correction of the account is set to 2, not only the rows that
-            ' produced vouchers. This runs in the same transaction, so it commits or rolls back
-            ' with the vouchers.
-            SqlCmd.CommandText = "Update cmnCustomerInterestCorrection  Set Status = 2 Where (Account = @Account) AND (Status=0)"
-            SqlCmd.Parameters.Add("@Account", AccountID)
-            SqlCmd.ExecuteNonQuery()
+            ' A listed correction is set to 2 when it produced a voucher or has nothing to post; one
+            ' the balance check skipped stays pending. This runs in the same transaction, so it
+            ' commits or rolls back with the vouchers.
+            SqlCmd.CommandText = "Update cmnCustomerInterestCorrection  Set Status = 2 Where (ID = @ID) AND (Status=0)"
+            For Each row In dsLookup.cmnCustomerInterestCorrectionPosting.Rows
+                If row("FinalAmount") = 0 OrElse dt_VoucherHead_Schema.Select("VoucherReference=" & row("ID")).Length > 0 Then
+                    ' The command is reused, so its earlier parameter must be cleared first.
+                    SqlCmd.Parameters.Clear()
+                    SqlCmd.Parameters.Add("@ID", row("ID"))
+                    SqlCmd.ExecuteNonQuery()
+                End If
+            Next
             ' The grid is cleared before Commit. If Commit throws, the rows are already gone from
             ' the screen and must be reloaded with Fill.
             dsLookup.cmnCustomerInterestCorrectionPosting.Clear()

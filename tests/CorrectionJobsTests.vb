@@ -142,10 +142,24 @@ Public Class CorrectionJobsTests
     ' The pending 15.75 is listed, lowered to 15 and posted: the customer is debited and the interest
     ' income (41/0001 = 16) credited on an automatic correction entry (type 5, SysID 102, ReferenceType 110)
     ' of 15 December with value date 30 November, previewed first; the correction is posted (Status 2).
+    ' Before that, while the type's debit balance rule holds it back (a deposit of 10000 leaves 12/1002 in
+    ' credit), nothing is posted and it stays pending.
     <Fact>
     Public Sub Correction_IsReviewedEditedAndPosted()
         Calculate()
         Dim ID As Integer = CInt(fx.Query("SELECT ID FROM cmnCustomerInterestCorrection").Rows(0)(0))
+        Voucher(#12/11/2026#, #12/11/2026#, 1, 0, 0, 0, 5, 10000, 2)
+        fx.Query("UPDATE cmnCustomerInterestAccountTypes SET CheckDrBalance = 1 WHERE ID = 1")
+        Common.clsCommon.SystemSettings.CheckEndOfPeriod_DB_Balance_Posting = True
+        drv.Messages.Clear()
+        Try
+            Click(Posting("12/1002"), "btnPost")
+        Finally
+            Common.clsCommon.SystemSettings.CheckEndOfPeriod_DB_Balance_Posting = False
+            fx.Query("UPDATE cmnCustomerInterestAccountTypes SET CheckDrBalance = 0 WHERE ID = 1")
+        End Try
+        Assert.Equal("No Trasactions To Post|Done", String.Join("|", drv.Messages.ToArray()))
+        Assert.Equal("5 20261215 20261101-20261130 0 15.75 False 0 0", Corrections())
         Dim frm As PostInterestCorrection = Posting("12/1002")
         Dim rows As DataTable = frm.dsLookup.cmnCustomerInterestCorrectionPosting
         Assert.Equal(1, rows.Rows.Count)
