@@ -568,8 +568,7 @@ SELECT TOP 1 ID FROM cmnCustomersInterestFacilities WHERE (CustomerInterestID = 
 END
 GO
 
--- frmFacilities calls this name for its "next" button: the next facility of the same record.
-CREATE PROCEDURE brkMarketCustomers_MoveNext
+CREATE PROCEDURE cmnCustomersInterestFacilities_MoveNext
     @ID int,
     @IDD int
 AS

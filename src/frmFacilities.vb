@@ -100,7 +100,7 @@ Public Class frmFacilities
         If currentPosition = -1 Then MoveFirst()
     End Sub
     Protected Overrides Sub MoveNext()
-        cm = New SqlClient.SqlCommand("brkMarketCustomers_MoveNext", cnPririnor)
+        cm = New SqlClient.SqlCommand("cmnCustomersInterestFacilities_MoveNext", cnPririnor)
         cm.CommandType = 4
         cm.Parameters.Add("@ID", currentPosition)
         cm.Parameters.Add("@IDD", Customer_Number)
@@ -241,11 +241,10 @@ Public Class frmFacilities
 
                 If Message Is Nothing Then
 
-                    ' Grouping by ID yields one row per facility, and only the first row read is
-                    ' compared.
-                    .CommandText = "SELECT MAX(FacilitiesEndDate) AS EndDate,ID,CustomerInterestID FROM cmnCustomersInterestFacilities " _
+                    ' The latest end date of the account's facilities is compared.
+                    .CommandText = "SELECT MAX(FacilitiesEndDate) AS EndDate,CustomerInterestID FROM cmnCustomersInterestFacilities " _
                             & "Where (CustomerInterestID = @Customer) " _
-                            & "GROUP BY ID,CustomerInterestID"
+                            & "GROUP BY CustomerInterestID"
 
                     Reader = .ExecuteReader
 

@@ -266,8 +266,13 @@ Public Class EntryJobsTests
             fac.dtEndDate.Value = CDate(period(1))
             Click(fac.btnSaveMe)
         Next
+        ' Once both are closed, a period that begins before the later one ends is refused.
+        fx.Query("UPDATE cmnCustomersInterestFacilities SET Closed = 1")
+        fac.dtBeginDate.Value = #8/1/2027#
+        Click(fac.btnSaveMe)
+        fx.Query("UPDATE cmnCustomersInterestFacilities SET Closed = 0 WHERE CreditLimit = 60000")
         frm.Close()
-        Assert.Equal("Invalid date interval|This interval had been used before|التسهيلات القديمة لم تغلق", String.Join("|", drv.Messages.ToArray()))
+        Assert.Equal("Invalid date interval|This interval had been used before|التسهيلات القديمة لم تغلق|This interval had been used before", String.Join("|", drv.Messages.ToArray()))
         Dim dt As DataTable = fx.Query("SELECT f.*, i.Account FROM cmnCustomersInterestFacilities f INNER JOIN cmnCustomersInterest i ON f.CustomerInterestID = i.ID ORDER BY f.ID")
         Assert.Equal(2, dt.Rows.Count)
         Assert.Equal(Id("12/1003"), dt.Rows(0)("Account"))
