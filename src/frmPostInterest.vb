@@ -928,8 +928,8 @@ Public Class frmPostInterest
     ''' <summary>
     ''' Marks interest headers as Status 2 with ToDate set to mDate, then moves their Status 1
     ''' details to Status 2. With AccType 0 it works on the header given by ID. Otherwise it works
-    ''' on every Status 0 header of the type and on the details of one header of that type. Returns
-    ''' False after showing any error, which makes the caller roll back.
+    ''' on every Status 0 header of the type and on the details of the newest header of that type.
+    ''' Returns False after showing any error, which makes the caller roll back.
     ''' </summary>
     Private Function UpdateHeaderRecord(ByVal ID As Integer, ByVal mDate As Date, Optional ByVal AccType As Integer = 0, Optional ByVal Transaction As SqlClient.SqlTransaction = Nothing) As Boolean
         Dim UpdateHeaderRecordResult As Boolean
@@ -955,9 +955,9 @@ Public Class frmPostInterest
                 MainCommand.Parameters.Add("@ID", AccType)
                 MainCommand.ExecuteNonQuery()
                 If OldTransactID = 0 Then
-                    ' Reads the first ID returned for the type; the Status 1 details of that
-                    ' header are the ones moved to Status 2.
-                    MainCommand.CommandText = "Select ID From cmnCustomersInterestHeader where InterestAccountType=@ID "
+                    ' Reads the newest header of the type, the one just closed; its Status 1
+                    ' details are the ones moved to Status 2.
+                    MainCommand.CommandText = "Select ID From cmnCustomersInterestHeader where InterestAccountType=@ID ORDER BY ID DESC"
                     Dim result As SqlClient.SqlDataReader
                     result = MainCommand.ExecuteReader
                     If result.Read Then

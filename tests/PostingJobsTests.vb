@@ -137,6 +137,16 @@ Public Class PostingJobsTests
         Assert.Equal(2, CInt(h("Status")))
         Assert.Equal(#12/15/2026#, CDate(h("ToDate")))
         Assert.Equal(0, fx.Query("SELECT ID FROM cmnCustomersInterestDetails WHERE Status <> 2").Rows.Count)
+
+        ' A later period accrued on another chart has no rows to post on this one: it is closed with its rows.
+        fx.Query("INSERT INTO cmnCustomersInterestHeader (InterestAccountType, FromDate, ChartOfAccount, Status) SELECT MAX(ID), '20261215', 2, 0 FROM cmnCustomerInterestAccountTypes")
+        Accrue(#12/15/2026#, 0, 5, 1)
+        frm = Open(New frmPostInterest)
+        ScreenDriver.Find(Of CheckedListBox)(frm, "lstInterestTypes").SetItemChecked(0, True)
+        Click(ScreenDriver.Find(Of Button)(frm, "btnVoucher"))
+        frm.Close()
+        Assert.Equal("No transactions to post", drv.LastMessage())
+        Assert.Equal(0, fx.Query("SELECT ID FROM cmnCustomersInterestDetails WHERE Status <> 2").Rows.Count)
     End Sub
 
     ' 12/1002 and 12/1004 are ticked and 12/1002's final debit interest set to 5 (of 6); a
