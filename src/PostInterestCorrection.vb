@@ -698,16 +698,18 @@ Public Class PostInterestCorrection
                     MessageBox.Show("No Trasactions To Post")
                 End If
             End If
+            ' The command is reused, so its earlier @Account parameter must be cleared before
+            ' @ID is added.
+            SqlCmd.Parameters.Clear()
             SqlCmd.Transaction = Sqltrn
             ' A listed correction is set to 2 when it produced a voucher or has nothing to post; one
             ' the balance check skipped stays pending. This runs in the same transaction, so it
             ' commits or rolls back with the vouchers.
             SqlCmd.CommandText = "Update cmnCustomerInterestCorrection  Set Status = 2 Where (ID = @ID) AND (Status=0)"
+            SqlCmd.Parameters.Add("@ID", GetType(Integer))
             For Each row In dsLookup.cmnCustomerInterestCorrectionPosting.Rows
                 If row("FinalAmount") = 0 OrElse dt_VoucherHead_Schema.Select("VoucherReference=" & row("ID")).Length > 0 Then
-                    ' The command is reused, so its earlier parameter must be cleared first.
-                    SqlCmd.Parameters.Clear()
-                    SqlCmd.Parameters.Add("@ID", row("ID"))
+                    SqlCmd.Parameters("@ID").Value = row("ID")
                     SqlCmd.ExecuteNonQuery()
                 End If
             Next
